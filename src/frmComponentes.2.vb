@@ -1,0 +1,33 @@
+Imports App.Globals
+
+Partial Public Class frmComponentes
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SetupForm()
+
+        Call InitializeComponent()
+        _resizer = New Redimensionar.Redimensionar
+        _resizer.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
+
+        ' _database and _utilities must already be assigned when this runs, because the colour
+        ' scheme is read through their connection and values.
+        _colorizer = New Redimensionar.Colorear(_database.conexion, _utilities.disco_num, _utilities.proc)
+        _colorizer.ColorearFormulario(Me)
+        ''Se declara las preferencias del sistema
+        If If(LCase(_database.conexion.ConnectionString).Contains(StringConstants.GetString(365)), 1, 0) = NumericConstants.GetValue(268) Then
+            _providerName = StringConstants.GetString(402)
+        ElseIf LCase(_database.conexion.ConnectionString).Contains(StringConstants.GetString(431)) Or LCase(_database.conexion.ConnectionString).Contains(StringConstants.GetString(440)) Then
+            ' Only this branch changes the editing flag. The first branch sets the provider name
+            ' but keeps whatever value the flag already had.
+            _isEditingEnabled = CBool(NumericConstants.GetValue(272))
+            _providerName = StringConstants.GetString(402)
+        End If
+
+        ' This must follow provider detection, which sets the flag.
+        If If(_isEditingEnabled, 1, 0) = NumericConstants.GetValue(276) Then
+            ConfigureComponentMode()
+        End If
+
+        lblDescClonar.Text = _cloneDescription
+    End Sub
+End Class

@@ -1,0 +1,228 @@
+Imports FacturacionElectronicaPV
+Imports Avisos
+Partial Public Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SelectGridRow(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridProductos.CellClick
+        Dim veces As Long = e.RowIndex
+        If (veces < 0) Or (veces >= Me.gridProductos.Rows.Count) Then
+            veces = 0
+        End If
+
+        If veces > -1 Then
+            Me.gridProductos.ClearSelection()
+            Me.gridProductos.CurrentCell = Me.gridProductos.Rows(CInt(veces)).Cells("nombre")
+            Me.gridProductos.Refresh()
+            ShowSelectedProduct()
+        End If
+    End Sub
+
+    Private Function GetNextCode() As Long
+        Dim codigNew As Long = 0
+        Dim sQuery As String = "SELECT Max(codigo) as 'codigo' FROM articulos "
+
+        If (Me._database.idCliente > 0) Then
+            sQuery = sQuery & " WHERE idCliente=" & Me._database.idCliente
+        End If
+
+        Dim reader As DataTableReader = Me._database.ConsultaBD_DataTableReader(sQuery)
+
+        If (reader.Read()) Then
+            codigNew = CLng(IIf(IsDBNull(reader("codigo")), 0, reader("codigo")))
+            codigNew = codigNew + 1
+        End If
+
+        Return codigNew
+    End Function
+
+    Private Function CheckCodeAvailable(Optional ByVal codigoBarraAnterior As String = "") As Boolean
+        Dim correcto As Boolean = True
+        Dim codigo As String = Me.txtCodigo.Text
+        codigo = codigo.Replace("'", "")
+        Dim sQuery As String = "SELECT top 1 * FROM articulos WHERE codigoBarra= '" & codigo & "' AND codigo <> " & Me.codigo
+        If (Me._database.idCliente > 0) Then
+            sQuery = sQuery & " AND idCliente = " & Me._database.idCliente
+            If Me._database.tienda > 0 Then
+                sQuery = sQuery & " AND tienda = " & Me._database.tienda
+            End If
+        End If
+        Dim reader As DataTableReader = Me._database.ConsultaBD_DataTableReader(sQuery)
+        If (reader.Read()) Then
+            correcto = False
+            MsgBox("El código de barras del producto /" & reader("nombre"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+        End If
+        If (correcto = True) Then
+            Dim cadenaAcumulada(4) As String
+            cadenaAcumulada(0) = "SELECT top 1 * FROM articulos WHERE tipo='"
+            cadenaAcumulada(1) = codigo
+            cadenaAcumulada(2) = "' AND codigo <> "
+            Dim codigoAnteriorNumerico As Long
+            If Long.TryParse(codigoBarraAnterior, codigoAnteriorNumerico) Then
+                cadenaAcumulada(3) = CStr(codigoAnteriorNumerico)
+            Else
+                cadenaAcumulada(3) = String.Empty
+            End If
+            cadenaAcumulada(4) = ""
+            sQuery = String.Concat(cadenaAcumulada)
+            If (Me._database.idCliente > 0) Then
+                Dim cadenaAcumulada_1(4) As String
+                cadenaAcumulada_1(0) = sQuery
+                cadenaAcumulada_1(1) = " AND idCliente = "
+                cadenaAcumulada_1(2) = CStr(Me._database.idCliente)
+                cadenaAcumulada_1(3) = " AND idCliente = "
+                cadenaAcumulada_1(4) = CStr(Me._database.idCliente)
+                sQuery = String.Concat(cadenaAcumulada_1)
+                If Me._database.tienda > 0 Then
+                    Dim cadenaAcumulada_2(4) As String
+                    cadenaAcumulada_2(0) = sQuery
+                    cadenaAcumulada_2(1) = " AND tienda = "
+                    cadenaAcumulada_2(2) = CStr(Me._database.tienda)
+                    cadenaAcumulada_2(3) = " AND tienda = "
+                    cadenaAcumulada_2(4) = CStr(Me._database.tienda)
+                    sQuery = String.Concat(cadenaAcumulada_2)
+                End If
+            End If
+            reader = Me._database.ConsultaBD_DataTableReader(sQuery)
+            If (reader.Read()) Then
+                correcto = False
+                If reader("codigo") <> Me.codigo Then
+                    Dim result As MsgBoxResult = MsgBox("El código de barras del producto /" & reader("nombre"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                Else
+                    Dim result As MsgBoxResult = MsgBox("No se ha detectado cambios en el código de barras.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                End If
+
+            End If
+        End If
+        Return correcto
+    End Function
+
+    Private Function ValidateInput() As Boolean
+        Dim correcto As Boolean = False
+
+        If txtImpuesto.Text.Length > 0 Then
+            If _veriFactuActivo Then
+                Dim connectionVF As ConexionNet = New ConexionNet(_database.conexion)
+                If (FuncionesComunes.TieneActivadoConsentimientoVeriFactu(connectionVF) = True) AndAlso (FuncionesComunes.ComprobarImpuesto(connectionVF, CDbl(Me.txtImpuesto.Text), True) = False) Then
+                    MsgBox("El Impuesto " & CDbl(Me.txtImpuesto.Text) & " no está disponible para el ámbito de aplicación del producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                    txtImpuesto.Focus()
+                    Return False
+                End If
+            End If
+
+        End If
+
+        If txtDescripcion.Text.Length > 0 Then
+            If (cbProveedor.SelectedIndex = -1) = False Then
+                If (cbSeccion.SelectedIndex = -1) = False Then
+                    If txtPrecio.Text.Length > 0 Then
+                        If txtCoste.Text.Length > 0 Then
+                            If txtImpuesto.Text.Length > 0 Then
+                                correcto = True
+                            Else
+                                Dim result As MsgBoxResult = MsgBox("Es obligatorio elegir el Impuesto para el Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                                Me.txtImpuesto.Focus()
+                            End If
+                        Else
+                            MsgBox("Es obligatorio ingresar el Coste del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                            Me.txtCoste.Focus()
+                        End If
+                    Else
+                        Dim result As MsgBoxResult = MsgBox("Es obligatorio ingresar el Precio del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                        Me.txtPrecio.Focus()
+                    End If
+                Else
+                    MsgBox("Es obligatorio elegir la Seccion del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                    Me.cbSeccion.Focus()
+
+                End If
+            Else
+                Dim result As MsgBoxResult = MsgBox("Es obligatorio elegir el Proveedor del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                Me.cbProveedor.Focus()
+            End If
+        Else
+            Dim result As MsgBoxResult = MsgBox("Es obligatorio ingresar un Nombre para el Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+            Me.txtDescripcion.Focus()
+        End If
+
+        Return correcto
+
+    End Function
+
+    Public Function TieneActivadoVeriFactu() As Boolean
+        Dim verifactu As Boolean
+        Dim reader As DataTableReader = Me._database.ConsultaBD_DataTableReader("SELECT TOP 1 tipoVerifactu FROM configuracion ")
+
+        If (reader.Read()) Then
+            If (reader("tipoVerifactu") = "S") Then
+                verifactu = True
+            Else
+                verifactu = False
+            End If
+        Else
+            verifactu = True
+            Dim q As Integer = Me._database.GrabacionBD("INSERT INTO configuracion (tipoVerifactu) VALUES('S')")
+        End If
+
+        reader.Close()
+        Return verifactu
+    End Function
+
+    Public Function ComprobarImpuestoVF(impTmp As Double) As Boolean
+        Select Case impTmp
+            Case 21.0, 10.0, 4.0, 0.0
+                Return True
+            Case Else
+                Return False
+        End Select
+    End Function
+
+    Private Sub OnNewProduct(sender As Object, e As EventArgs) Handles cmdNuevo.Click
+        If Me._utilities.ComprobarLimiteItems("limiteProductos") = False Then
+            If ComprobarPermiso(Me.cmdNuevo.Name) = True Then
+                'Ponemos la variable _isNewRecord como cierto -> para meter dentro del codigo saber si esta dándose de alta
+                Me._isNewRecord = True
+                Me.LimpiarCampos()
+                Me.SetButtonsVisible(True)
+                Me.txtStock.ReadOnly = False
+                Me.txtCodigo.Focus()
+            End If
+
+        Else
+            Dim frmAviso As New frmAvisoLimite("limiteProductos")
+            frmAviso.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub FilterTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuscaCodigo.TextChanged, txtBuscaNombre.TextChanged
+        Dim caja As TextBox
+
+        caja = CType(sender, TextBox)
+        If caja.Name = "txtBuscaCodigo" Then
+            Dim agrupado As Long = Filtrar_DataGridView(sender.Text, "codigoBarra", gridProductos)
+            If agrupado = 0 Then
+                Me.LoadProductGrid(sender.Text)
+            End If
+        Else
+            Filtrar_DataGridView(sender.Text, "nombre", gridProductos)
+        End If
+    End Sub
+
+    Public Function Filtrar_DataGridView(ByVal texto As String, ByVal campo As String, ByVal DataGridView As DataGridView) As Integer
+        If (Me._bindingProductos.DataSource Is System.DBNull.Value) Then
+            Return 0
+        End If
+
+        Try
+            Dim myfilter As String = String.Empty
+            If texto.Length > 0 Then
+                myfilter = campo + " ='" + texto + "'"
+            End If
+            Me._bindingProductos.Filter = myfilter
+            DataGridView.DataSource = Me._bindingProductos.DataSource
+            Me.ResaltarCeldasVacias()
+            Return Me._bindingProductos.Count
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
+End Class

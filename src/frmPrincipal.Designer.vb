@@ -1,0 +1,50 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbSeccionBusca As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtStockMinimo As System.Windows.Forms.TextBox
+    Friend WithEvents txtStock As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents frOkCancel As System.Windows.Forms.Panel
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdGuardar As System.Windows.Forms.Button
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents frProveedores As System.Windows.Forms.Panel
+    Friend WithEvents cmdAddProveedor As System.Windows.Forms.Button
+    Friend WithEvents cmdSalirProveedor As System.Windows.Forms.Button
+    Friend WithEvents gridProveedores As System.Windows.Forms.DataGridView
+    Friend WithEvents txtCosteAux As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents cbProveedorAux As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cmdOtrosProveedores As System.Windows.Forms.Button
+    Friend WithEvents codProveedorAux As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NomProveedorAux As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CosteAux As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents cmdCambioPrecios As System.Windows.Forms.Button
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents picImagenTPV As System.Windows.Forms.PictureBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents picColorTPV As System.Windows.Forms.Button
+    Friend WithEvents cmdYoutube As System.Windows.Forms.Button
+    Friend WithEvents chkActivo As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdCopiarProducto As System.Windows.Forms.Button
+    Friend WithEvents lblDescClonar As System.Windows.Forms.Label
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents optPeso As System.Windows.Forms.RadioButton
+    Friend WithEvents optUnidades As System.Windows.Forms.RadioButton
+    Friend WithEvents Label23 As Label
+    Friend WithEvents fr_NuevoCodigo As Panel
+    Friend WithEvents fr_NuevoCodigo_2 As Panel
+    Friend WithEvents Label30 As Label
+    Friend WithEvents lblProducto As Label
+    Friend WithEvents cmdCancelarCod As Button
+    Friend WithEvents grid_Codigos As DataGridView
+End Class
