@@ -30,4 +30,9 @@ Partial Public Class frmComponentes
 
         lblDescClonar.Text = _cloneDescription
     End Sub
+
+    ''' <summary>Below Full HD the window takes the whole working area.</summary>
+    Private Sub ConfigureComponentMode()
+        If Screen.PrimaryScreen.WorkingArea.Width < 1920 Then Me.WindowState = FormWindowState.Maximized
+    End Sub
 End Class

@@ -125,7 +125,7 @@ Partial Public Class frmComponentes
             Else
 
                 If rwProducto.Cells(CLM_bar_alerta_producto2).Value = True Then
-                    rwProducto.DefaultCellStyle.BackColor = Color.LightYellow
+                    rwProducto.DefaultCellStyle.BackColor = System.Drawing.Color.LightYellow
                 End If
 
             End If
@@ -192,7 +192,7 @@ Partial Public Class frmComponentes
             Else
 
                 If rwProducto.Cells(CLM_bar_alerta_producto2).Value = True Then
-                    rwProducto.DefaultCellStyle.BackColor = Color.LightGreen
+                    rwProducto.DefaultCellStyle.BackColor = System.Drawing.Color.LightGreen
                 End If
 
             End If

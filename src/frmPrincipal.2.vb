@@ -112,7 +112,7 @@ Partial Public Class frmPrincipal
 
         Dim miconex = New FacturacionElectronicaPV.ConexionNet(_database.conexion)
         ' The flag is only ever set to True here, never cleared.
-        If FacturacionElectronicaPV.FuncionesComunes.TieneActivadoVeriFactu(miconex) Then _veriFactuActivo = True
+        If TieneActivadoVeriFactu() Then _veriFactuActivo = True
 
 
     End Sub
@@ -275,11 +275,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub CargarProductos()
-        Dim s As String = "Select * from Productos.Productos WHERE EsProductoElaborado=" & _esElaborado
+        Dim s As String = "Select * from Productos.Productos WHERE elaborado=" & _esElaborado
 
-        If _database.idCliente > 0 Then s = s & " AND cuenta=" & _database.idCliente
+        If _database.idCliente > 0 Then s = s & " AND idCliente=" & _database.idCliente
 
-        s &= " ORDER BY Productos.Productos.Descripcion ASC"
+        s &= " ORDER BY Productos.Productos.nombre ASC"
 
         Dim dt As DataTable = _database.ConsultaBD_DataTable(s)
 
@@ -295,10 +295,10 @@ Partial Public Class frmPrincipal
 
     Private Sub ResaltarCeldasVacias()
         For Each dr As DataGridViewRow In gridProductos.Rows
-            If IsDBNull(dr.Cells("Estado").Value) = False Then
-                ' Products with Estado 0 are shown in light yellow; rows with a null Estado are
+            If IsDBNull(dr.Cells("activo").Value) = False Then
+                ' Products with activo 0 are shown in light yellow; rows with a null activo are
                 ' left as they are.
-                If dr.Cells("Estado").Value = 0 Then
+                If dr.Cells("activo").Value = 0 Then
                     dr.DefaultCellStyle.BackColor = Color.LightYellow
                 End If
             End If

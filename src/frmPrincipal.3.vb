@@ -17,7 +17,7 @@ Partial Public Class frmPrincipal
 
         ' Doubling each single quote keeps a name with an apostrophe inside the literal. An empty
         ' search becomes '%%' and lists every active product of the current type.
-        Dim sql As String = "SELECT * FROM productos WHERE activo=1 AND nombre like '%" & Replace(consulta, "'", "''") & "%' AND tipoProducto = " & _esElaborado
+        Dim sql As String = "SELECT * FROM Productos WHERE activo=1 AND nombre like '%" & Replace(consulta, "'", "''") & "%' AND elaborado = " & _esElaborado
 
         ' An idCliente of zero or less adds no client filter.
         If _database.idCliente > 0 Then
@@ -108,10 +108,10 @@ txtBuscaColumna.LostFocus, txtBuscaFila.LostFocus, txtBuscaPasillo.LostFocus, tx
 
             r = gridProductos.Rows(indice)
 
-            codigo = r.Cells("id").Value
+            codigo = r.Cells("codigo").Value
 
 
-            txtCodigo.Text = IIf(IsDBNull(r.Cells("ref").Value), "", r.Cells("ref").Value)
+            txtCodigo.Text = IIf(IsDBNull(r.Cells("codigoBarra").Value), "", r.Cells("codigoBarra").Value)
             txtDescripcion.Text = IIf(IsDBNull(r.Cells("nombre").Value), "", r.Cells("nombre").Value)
             ' Empty prices and stock show FORMATO rather than a blank box.
             txtCoste.Text = IIf(IsDBNull(r.Cells("precioCompra").Value), FORMATO, r.Cells("precioCompra").Value)

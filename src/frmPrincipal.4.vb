@@ -19,7 +19,7 @@ Partial Public Class frmPrincipal
 
     Private Function GetNextCode() As Long
         Dim codigNew As Long = 0
-        Dim sQuery As String = "SELECT Max(codigo) as 'codigo' FROM articulos "
+        Dim sQuery As String = "SELECT Max(codigo) as 'codigo' FROM Productos "
 
         If (Me._database.idCliente > 0) Then
             sQuery = sQuery & " WHERE idCliente=" & Me._database.idCliente
@@ -39,7 +39,7 @@ Partial Public Class frmPrincipal
         Dim correcto As Boolean = True
         Dim codigo As String = Me.txtCodigo.Text
         codigo = codigo.Replace("'", "")
-        Dim sQuery As String = "SELECT top 1 * FROM articulos WHERE codigoBarra= '" & codigo & "' AND codigo <> " & Me.codigo
+        Dim sQuery As String = "SELECT top 1 * FROM Productos WHERE codigoBarra= '" & codigo & "' AND codigo <> " & Me.codigo
         If (Me._database.idCliente > 0) Then
             sQuery = sQuery & " AND idCliente = " & Me._database.idCliente
             If Me._database.tienda > 0 Then
@@ -53,7 +53,7 @@ Partial Public Class frmPrincipal
         End If
         If (correcto = True) Then
             Dim cadenaAcumulada(4) As String
-            cadenaAcumulada(0) = "SELECT top 1 * FROM articulos WHERE tipo='"
+            cadenaAcumulada(0) = "SELECT top 1 * FROM Productos WHERE tipo='"
             cadenaAcumulada(1) = codigo
             cadenaAcumulada(2) = "' AND codigo <> "
             Dim codigoAnteriorNumerico As Long
@@ -102,7 +102,7 @@ Partial Public Class frmPrincipal
         If txtImpuesto.Text.Length > 0 Then
             If _veriFactuActivo Then
                 Dim connectionVF As ConexionNet = New ConexionNet(_database.conexion)
-                If (FuncionesComunes.TieneActivadoConsentimientoVeriFactu(connectionVF) = True) AndAlso (FuncionesComunes.ComprobarImpuesto(connectionVF, CDbl(Me.txtImpuesto.Text), True) = False) Then
+                If (FuncionesComunes.TieneActivadoConsentimientoVeriFactu(connectionVF) = True) AndAlso (ComprobarImpuestoVF(CDbl(Me.txtImpuesto.Text)) = False) Then
                     MsgBox("El Impuesto " & CDbl(Me.txtImpuesto.Text) & " no está disponible para el ámbito de aplicación del producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
                     txtImpuesto.Focus()
                     Return False

@@ -11,18 +11,18 @@ Partial Public Class frmPrincipal
             point.X = Me.Left + fr_NuevoCodigo.Left + fr_NuevoCodigo_2.Left + 0
             Dim size As Size
             size = fr_NuevoCodigo_2.Size()
-            Dim frm As New frmEliminarCBarras(point, size, _resizer, _colorear, grid_Codigos.CurrentRow.Cells("CODIGO").Value)
+            Dim frm As New frmEliminarCBarras(point, size, _resizer, _colorear, grid_Codigos.CurrentRow.Cells("NUEVOCODIGO").Value)
             If frm.ShowDialog() = DialogResult.OK Then
                 ' The row is read again after the dialog closes, so the row current at that moment
                 ' is the one deleted.
-                EliminarCodigoBarras(grid_Codigos.CurrentRow.Cells("CODIGO").Value, codigo, grid_Codigos)
+                EliminarCodigoBarras(grid_Codigos.CurrentRow.Cells("NUEVOCODIGO").Value, codigo, grid_Codigos)
             End If
         End If
     End Sub
     Public Sub EliminarCodigoBarras(nuevocodigo As String, codigo As Long, ByRef grid As DataGridView)
         ' An empty code deletes nothing and leaves the grid as it was.
         If nuevocodigo <> "" Then
-            Dim RESULTADO As Integer = _database.Delete_BD_Local("codigosbarras", {"codigoaguja", codigo, "nuevocodigo", nuevocodigo, "agregado", "="})
+            Dim RESULTADO As Integer = _database.Delete_BD_Local("Articulos_CodigosBarras", "COD=" & codigo & " AND NUEVOCODIGO='" & nuevocodigo.Replace("'", "''") & "'")
             ' Reloads the grid from the table so that it shows what remains after the delete.
             CargarCodigosBarras(grid, codigo)
         End If
@@ -117,5 +117,10 @@ Partial Public Class frmPrincipal
             _displayMode = "Briridex"
         End If
         If _esSoloLectura Then ReconfigurarFormulario_smallvsFulLHD()
+    End Sub
+
+    ''' <summary>Below Full HD the screen takes the whole working area.</summary>
+    Private Sub ReconfigurarFormulario_smallvsFulLHD()
+        If Screen.PrimaryScreen.WorkingArea.Width < 1920 Then Me.WindowState = FormWindowState.Maximized
     End Sub
 End Class

@@ -163,7 +163,7 @@ Partial Public Class frmPrincipal
     Friend WithEvents subseccion As DataGridViewTextBoxColumn
     Friend WithEvents impuesto As DataGridViewTextBoxColumn
     Friend WithEvents observaciones As DataGridViewTextBoxColumn
-    Friend WithEvents color As DataGridViewTextBoxColumn
+    Friend WithEvents colorColumna As DataGridViewTextBoxColumn
     Friend WithEvents imagen As DataGridViewTextBoxColumn
     Friend WithEvents Activo As DataGridViewTextBoxColumn
     Friend WithEvents modoVenta As DataGridViewTextBoxColumn
