@@ -260,8 +260,9 @@ Partial Public Class frmPrincipal
         ' and move together.
         Dim dtBusca As DataTable = _database.ConsultaBD_DataTable(s)
         ' Values fill columns in table order, so this relies on Codigo and Nombre being the first
-        ' two columns of the query; the row goes after the query results.
+        ' two columns of the query; sorted by code, "Todos" (0) comes first.
         dtBusca.Rows.Add(0, "Todos")
+        dtBusca.DefaultView.Sort = "Codigo"
         cbProveedorBusca.DataSource = dtBusca
         cbProveedorBusca.DisplayMember = "Nombre"
         cbProveedorBusca.ValueMember = "Codigo"

@@ -226,3 +226,82 @@ Partial Public Class frmPrincipal
         End Try
     End Function
 End Class
+
+Partial Public Class frmPrincipal
+
+    Private Sub OnSeccionBuscaChanged(sender As Object, e As EventArgs) Handles cbSeccionBusca.SelectedIndexChanged
+        ' Index -1 (set while a product is shown) filters nothing; "TODAS" (0) shows all.
+        If cbSeccionBusca.SelectedIndex > -1 AndAlso IsNumeric(cbSeccionBusca.SelectedValue) Then
+            Filtrar_DataGridViewXSeccion(CLng(cbSeccionBusca.SelectedValue), gridProductos)
+        End If
+    End Sub
+
+    Private Sub OnProveedorBuscaChanged(sender As Object, e As EventArgs) Handles cbProveedorBusca.SelectedIndexChanged
+        ' Index -1 (set while a product is shown) filters nothing; "Todos" (0) shows all.
+        If cbProveedorBusca.SelectedIndex > -1 AndAlso IsNumeric(cbProveedorBusca.SelectedValue) Then
+            Filtrar_DataGridViewXProveedor(CLng(cbProveedorBusca.SelectedValue), gridProductos)
+        End If
+    End Sub
+
+    Private Function NumeroONulo(texto As String) As Object
+        If texto.Trim().Length = 0 Then Return DBNull.Value
+        Return CDbl(texto)
+    End Function
+
+    Private Sub SaveProduct(sender As Object, e As EventArgs) Handles cmdGuardar.Click
+        If ValidateInput() = False Then Exit Sub
+        If CheckCodeAvailable(CStr(codigo)) = False Then Exit Sub
+
+        ' The till image is copied under CARPETA and stored by its file name.
+        Dim imagen As String = ""
+        Dim origen As String = CStr(picImagenTPV.Tag)
+        If origen.Length > 0 Then
+            imagen = IO.Path.GetFileName(origen)
+            Dim destino As String = Application.StartupPath & CARPETA & imagen
+            If IO.Path.GetFullPath(origen) <> IO.Path.GetFullPath(destino) Then
+                IO.Directory.CreateDirectory(Application.StartupPath & CARPETA)
+                IO.File.Copy(origen, destino, True)
+            End If
+        End If
+
+        Dim valores As New Dictionary(Of String, Object) From {
+            {"@codigoBarra", txtCodigo.Text}, {"@nombre", txtDescripcion.Text}, {"@precioCompra", CDbl(txtCoste.Text)},
+            {"@precioSinIva", CDbl(txtPrecio.Text)}, {"@impuesto", CDbl(txtImpuesto.Text)}, {"@observaciones", txtObservaciones.Text},
+            {"@idProveedor", cbProveedor.SelectedValue}, {"@idFamilia", cbSeccion.SelectedValue}, {"@idSubSeccion", cbSubSeccion.SelectedValue},
+            {"@unidades", NumeroONulo(txtStock.Text)}, {"@stockMinimo", NumeroONulo(txtStockMinimo.Text)}, {"@activo", chkActivo.Checked},
+            {"@elaborado", chkElaborado.Checked}, {"@pasillo", txtPasillo.Text}, {"@fila", txtFila.Text}, {"@columna", txtColumna.Text},
+            {"@nserie", txtSerie.Text}, {"@masa", If(optPeso.Checked, 1, 0)}, {"@color", CStr(picColorTPV.Tag)}, {"@imagen", imagen}}
+        Dim campos As String = "codigoBarra=@codigoBarra, nombre=@nombre, precioCompra=@precioCompra, precioSinIva=@precioSinIva, impuesto=@impuesto, " &
+            "observaciones=@observaciones, idProveedor=@idProveedor, idFamilia=@idFamilia, idSubSeccion=@idSubSeccion, unidades=@unidades, " &
+            "stockMinimo=@stockMinimo, activo=@activo, elaborado=@elaborado, pasillo=@pasillo, fila=@fila, columna=@columna, nserie=@nserie, " &
+            "masa=@masa, color=@color, imagen=@imagen"
+
+        ' A product with codigo 0 (new or copied) is inserted under the next free code.
+        If codigo = 0 Then
+            codigo = GetNextCode()
+            valores.Add("@codigo", codigo)
+            valores.Add("@idCliente", _database.idCliente)
+            valores.Add("@tienda", _database.tienda)
+            _database.GrabacionBD("INSERT INTO Productos SET codigo=@codigo, idCliente=@idCliente, tienda=@tienda, " & campos, valores)
+        Else
+            valores.Add("@codigo", codigo)
+            _database.GrabacionBD("UPDATE Productos SET " & campos & " WHERE codigo=@codigo", valores)
+        End If
+
+        If _estaEnCR2 Then
+            _database.GrabacionBD("REPLACE INTO cambioPrecios (idProducto, tipoProduto, codImpuesto, codCabys, codTarifaImpuesto) VALUES (@codigo, @tipo, @impuesto, @cabys, @tarifa)",
+                New Dictionary(Of String, Object) From {{"@codigo", codigo}, {"@tipo", cmbTipoProdCR.Text}, {"@impuesto", cmbCodImpCR.Text}, {"@cabys", txtCodCabys.Text}, {"@tarifa", cmbCodTarifaImpuesto.Text}})
+        End If
+
+        ' The grid reloads and the saved product is shown.
+        Dim guardado As Long = codigo
+        CargarProductos()
+        For Each fila As DataGridViewRow In gridProductos.Rows
+            If CLng(fila.Cells("codigo").Value) = guardado Then gridProductos.CurrentCell = fila.Cells("nombre")
+        Next
+        ShowSelectedProduct()
+        lblDescClonar.Visible = False
+        SetButtonsVisible(False)
+    End Sub
+
+End Class

@@ -24,7 +24,7 @@ Partial Public Class frmPrincipal
             If codProv = 0 Or codProv = 4 Then
                 txtFiltro = ""
             Else
-                txtFiltro = "(codigo IN (SELECT codigo FROM Productos WHERE codProveedor = " & CStr(codProv)
+                txtFiltro = "idProveedor = " & CStr(codProv)
             End If
 
             ' An empty Filter string on a BindingSource removes any filtering.
@@ -59,7 +59,7 @@ Partial Public Class frmPrincipal
             If codSeccion = 0 Or codSeccion = 4 Then
                 txtFiltro = ""
             Else
-                txtFiltro = "(codigo IN (SELECT codigo FROM Productos WHERE codSeccion = " & CStr(codSeccion)
+                txtFiltro = "idFamilia = " & CStr(codSeccion)
             End If
 
             _bindingProductos.Filter = txtFiltro
@@ -170,11 +170,11 @@ Partial Public Class frmPrincipal
         ' is then added only there and never appears in the edit combo.
         Dim tablaBusca As DataTable = _database.ConsultaBD_DataTable(consulta)
         tablaBusca.Rows.Add(New Object() {0, "TODAS"})
+        tablaBusca.DefaultView.Sort = "codigo"
         cbSeccionBusca.DataSource = tablaBusca
         cbSeccionBusca.DisplayMember = "descripcion"
         cbSeccionBusca.ValueMember = "codigo"
-        ' "TODAS" is appended last, so index 0 selects the first section returned rather than
-        ' "TODAS".
+        ' Sorted by code, "TODAS" (0) is at index 0, so every product shows.
         cbSeccionBusca.SelectedIndex = 0
     End Sub
 

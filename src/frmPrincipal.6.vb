@@ -6,7 +6,7 @@ Partial Public Class frmPrincipal
 
 
     Private Sub LoadSuppliers()
-        Dim SQL As String = "Select * From Proveedores_Articulos where CODART=" & codigo
+        Dim SQL As String = "Select * From Productos_Proveedores where codigo=" & codigo
         Dim dt As DataTable = _database.ConsultaBD_DataTable(SQL)
         gridProveedores.DataSource = dt
     End Sub
@@ -15,7 +15,7 @@ Partial Public Class frmPrincipal
         ' Only clicks with a row index above zero go on. Any such click removes that supplier link
         ' for this product at once, with no prompt, and the grid is then reloaded.
         If e.RowIndex <= 0 Then Exit Sub
-        _database.Delete_BD_Local("Proveedores_Articulos", "CODART=" & codigo & " and CODPROV=" & gridProveedores.CurrentRow.Cells("CODPROV").Value)
+        _database.Delete_BD_Local("Productos_Proveedores", "codigo=" & codigo & " and codProveedor=" & gridProveedores.CurrentRow.Cells("codProveedor").Value)
         LoadSuppliers()
     End Sub
 
@@ -203,11 +203,11 @@ Partial Public Class frmPrincipal
         ' string.
         _codigoAlfa = _codigoAlfa.Replace("'", "''")
 
-        Dim SQL = "SELECT * FROM Articulos where CodAlfa='" & _codigoAlfa & "'"
+        Dim SQL = "SELECT * FROM Productos where codigoBarra='" & _codigoAlfa & "'"
 
         'TENER EN CUETA EL ID_CLIENTE
         If (_database.idCliente > 0) Then
-            SQL = SQL + " and ID_Cliente=" & _database.idCliente
+            SQL = SQL + " and idCliente=" & _database.idCliente
 
             If (_database.tienda > 0) Then
                 SQL = SQL + " and Tienda=" & _database.tienda
@@ -272,7 +272,7 @@ Partial Public Class frmPrincipal
 
         ' Asc of the Enter character is 13, which equals Keys.Enter.
         If (Asc(e.KeyChar) = Keys.Enter) Then
-            If CheckCodeAvailable(txtNuevoCodigo.Text) = False Then
+            If CheckCodeAvailable(txtNuevoCodigo.Text) = True Then
                 AñadirCodigoBarras(txtNuevoCodigo.Text, codigo, grid_Codigos)
                 txtNuevoCodigo.Text = ""
             End If
