@@ -12,8 +12,9 @@ for i in $(seq 60); do [ -S "$datos/sock" ] && break; sleep 1; done
 mysql -uroot -S "$datos/sock" < src/schema.sql && mysql -uroot -S "$datos/sock" < stubs/schema.sql || exit 1
 export PRODUCTOS_CONEXION="Server=localhost;Port=3307;User ID=productos;Password=productos;Database=Productos;"
 export MONO_IOMAP=all LANG=C.UTF-8
-consola=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
-xvfb-run -a -s "-screen 0 1920x1080x24" mono "$consola" tests/bin/Debug/net48/Productos.Tests.dll -noshadow -parallel none -noappdomain 2>&1 | tee "$datos/salida"
+# The runner goes beside the tests, so that the program's start folder is the tests' own.
+cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.* tests/bin/Debug/net48/
+xvfb-run -a -s "-screen 0 1920x1080x24" mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/Productos.Tests.dll -noshadow -parallel none -noappdomain 2>&1 | tee "$datos/salida"
 kill "$servidor"; wait "$servidor" 2>/dev/null
 resumen=$(grep -E "Total: [0-9]+" "$datos/salida" | tail -1)
 rm -rf "$datos"

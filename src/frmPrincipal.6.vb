@@ -12,9 +12,9 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OnSupplierCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProveedores.CellClick
-        ' Only clicks with a row index above zero go on. Any such click removes that supplier link
-        ' for this product at once, with no prompt, and the grid is then reloaded.
-        If e.RowIndex <= 0 Then Exit Sub
+        ' Only clicks on a row go on. Any such click removes that supplier link for this product
+        ' at once, with no prompt, and the grid is then reloaded.
+        If e.RowIndex < 0 Then Exit Sub
         _database.Delete_BD_Local("Productos_Proveedores", "codigo=" & codigo & " and codProveedor=" & gridProveedores.CurrentRow.Cells("codProveedor").Value)
         LoadSuppliers()
     End Sub
@@ -58,14 +58,14 @@ Partial Public Class frmPrincipal
     Private Sub PickColor(sender As Object, e As EventArgs) Handles picColorTPV.Click
         Dim Cor = New ColorDialog
         If Cor.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' Integer to String conversion, for example opaque red gives "-65536". ColorTPV
+            ' Integer to String conversion, for example opaque red gives "-65536". The Tag
             ' therefore holds a signed ARGB number as text.
             Dim colorArgb As String = Cor.Color.ToArgb
             If colorArgb.Length > 0 Then
-                ' These are late-bound calls on sender, so the clicked control must expose
-                ' ColorTPV and BackColorTPV or the call fails at run time.
-                sender.ColorTPV = colorArgb
-                sender.BackColorTPV = Cor.Color
+                ' Late-bound on sender: the colour button keeps the ARGB text in Tag, as the rest
+                ' of the form reads it, and shows the colour.
+                sender.Tag = colorArgb
+                sender.BackColor = Cor.Color
                 If _esModoLectura = True Then SetButtonsVisible(0)
             End If
         End If
@@ -84,10 +84,9 @@ Partial Public Class frmPrincipal
             If _ArchivoOrigen.Length > 0 Then
                 If IsFileSizeValid(_ArchivoOrigen) Then
 
-                    ' The same ColorTPV property that takes an ARGB string in PickColor takes the
-                    ' image path here.
-                    sender.ColorTPV = _ArchivoOrigen
-                    sender.ImagenTPV(_ArchivoOrigen)
+                    ' The picture keeps the image path in Tag, as the save reads it, and shows it.
+                    sender.Tag = _ArchivoOrigen
+                    sender.Load(_ArchivoOrigen)
 
                     If _esModoLectura = True Then SetButtonsVisible(1)
                 Else

@@ -43,7 +43,7 @@ Partial Public Class frmPrincipal
         ' Keeps the chosen subsection so it can be selected again after the subsections dialog may
         ' have changed the list.
         Dim subse = cbSubSeccion.SelectedValue
-        If IsNothing(cbSeccion.SelectedValue) Then
+        If Not IsNothing(cbSeccion.SelectedValue) Then
             LoadSubSecciones(cbSeccion.SelectedValue)
         End If
         Me.cbSubSeccion.SelectedValue = IIf(subse = Nothing, Nothing, subse)

@@ -10,7 +10,7 @@ Namespace Editores
         Private ReadOnly _tabla As New DataTable
         Public ReadOnly grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToDeleteRows = False}
         ''' <summary>The key of the row added or chosen when the form closes with OK.</summary>
-        Public codigo As Long
+        Public codigo As Integer
 
         Public Sub New(bd As ConexionBD.ConexionBD, titulo As String, consulta As String, clave As String)
             Text = titulo
@@ -20,14 +20,19 @@ Namespace Editores
             _adaptador = New MySqlDataAdapter(consulta, _cadena)
             Dim constructor As New MySqlCommandBuilder(_adaptador)
             _adaptador.InsertCommand = constructor.GetInsertCommand()
-            AddHandler _adaptador.RowUpdated, Sub(s, e) If e.StatementType = StatementType.Insert Then e.Row(clave) = e.Command.LastInsertedId
+            ' A row added here takes the key the server gave it, and is the one chosen.
+            AddHandler _adaptador.RowUpdated, Sub(s, e)
+                                                  If e.StatementType <> StatementType.Insert Then Exit Sub
+                                                  e.Row(clave) = e.Command.LastInsertedId
+                                                  codigo = CInt(e.Command.LastInsertedId)
+                                              End Sub
             _adaptador.Fill(_tabla)
             grid.DataSource = _tabla
             Dim cmdAceptar As New Button With {.Text = "Aceptar", .Dock = DockStyle.Bottom}
             AddHandler cmdAceptar.Click, Sub()
                                              grid.EndEdit()
+                                             If grid.CurrentRow IsNot Nothing AndAlso TypeOf grid.CurrentRow.Cells(clave).Value Is Integer Then codigo = CInt(grid.CurrentRow.Cells(clave).Value)
                                              _adaptador.Update(_tabla)
-                                             If grid.CurrentRow IsNot Nothing AndAlso Not IsDBNull(grid.CurrentRow.Cells(clave).Value) AndAlso grid.CurrentRow.Cells(clave).Value IsNot Nothing Then codigo = CLng(grid.CurrentRow.Cells(clave).Value)
                                              DialogResult = DialogResult.OK
                                          End Sub
             Controls.Add(grid)

@@ -71,16 +71,18 @@ Module Ayudante
     ''' Cancel). Returns the text of each dialog, in order.
     ''' </summary>
     Public Function ConDialogos(trabajo As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
-        Dim vistos As New List(Of String)
+        Dim vistos As New List(Of Form)
+        Dim textos As New List(Of String)
         Dim reloj As New Timer With {.Interval = 100}
+        ' Each tick answers the newest open dialog (again, if an answer did not close it yet).
         AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If f.Modal AndAlso f.Visible AndAlso Not vistos.Contains(f.GetHashCode().ToString()) Then
-                                           vistos.Add(f.GetHashCode().ToString())
-                                           vistos.Add(Texto(f))
-                                           If responder Is Nothing Then f.DialogResult = DialogResult.Cancel Else responder(f)
-                                       End If
-                                   Next
+                                   Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                                   If f Is Nothing Then Exit Sub
+                                   If Not vistos.Contains(f) Then
+                                       vistos.Add(f)
+                                       textos.Add(Texto(f))
+                                   End If
+                                   If responder Is Nothing Then f.DialogResult = DialogResult.Cancel Else responder(f)
                                End Sub
         reloj.Start()
         Try
@@ -89,7 +91,19 @@ Module Ayudante
             reloj.Stop()
             reloj.Dispose()
         End Try
-        Return vistos.Where(Function(v, i) i Mod 2 = 1).ToList()
+        Return textos
     End Function
+
+    ''' <summary>Answers a file dialog as a user does: types the file's name and clicks Open.</summary>
+    Public Sub ElegirFichero(dialogo As Form, ruta As String)
+        Dim banderas = BindingFlags.NonPublic Or BindingFlags.Instance
+        If dialogo.GetType().GetField("owner", banderas) Is Nothing Then
+            dialogo.DialogResult = DialogResult.OK
+            Return
+        End If
+        Dim propio As Object = Campo(dialogo, "owner")
+        CType(GetType(FileDialog).GetField("fileNameComboBox", banderas).GetValue(propio), ComboBox).Text = ruta
+        CType(GetType(FileDialog).GetField("openSaveButton", banderas).GetValue(propio), Button).PerformClick()
+    End Sub
 
 End Module
