@@ -12,11 +12,14 @@ Module Constantes
     Public Const TT_GENERAL As String = "08"
 
     ' Components screen: the products that can be components and their columns, as the designer's
-    ' DataPropertyNames read them. The derived table p gives bar_idCliente and bar_Descripcion.
-    Private Const GRAPH_Columnas As String = "SELECT p.codigo AS IdArticulo, p.codigoBarra AS codigo_cli, p.nserie AS SerieProd, p.pasillo, p.fila, p.columna, p.unidades AS stock, p.stockMinimo AS stockminimo, p.nombre AS descrip_producto, p.precioCompra AS coste, p.precioSinIva AS precio, p.codigoBarra AS codigo_barras, p.idProveedor AS proveedor, p.idFamilia AS seccion, p.idSubSeccion AS subseccion, p.impuesto, p.observaciones, p.color, p.imagen, p.activo AS Activo, p.masa AS modoVenta, p.alerta_producto, p.bar_Descripcion" &
-        " FROM (SELECT *, idCliente AS bar_idCliente, nombre AS bar_Descripcion, (precioSinIva IS NULL OR precioSinIva = 0) AS alerta_producto FROM Productos.Productos) p"
-    Public Const GRAPH_Script_ConsultaProductos_DataTable As String = GRAPH_Columnas & " WHERE p.elaborado = 0"
-    Public Const GRAPH_Script_ConsultaProductos_DataTableXcodigo1 As String = GRAPH_Columnas & " WHERE p.codigoBarra = '"
+    ' DataPropertyNames read them; the derived table p gives bar_idCliente and bar_Descripcion.
+    ' alerta_producto is -1 (True in Visual Basic) or 0.
+    Private Const GRAPH_Columnas As String = "SELECT p.codigo AS IdArticulo, p.codigoBarra AS codigo_cli, p.nserie AS SerieProd, p.pasillo, p.fila, p.columna, p.unidades AS stock, p.stockMinimo AS stockminimo, p.nombre AS descrip_producto, p.precioCompra AS coste, p.precioSinIva AS precio, p.codigoBarra AS codigo_barras, p.idProveedor AS proveedor, p.idFamilia AS seccion, p.idSubSeccion AS subseccion, p.impuesto, p.observaciones, p.color, p.imagen, p.activo AS Activo, p.masa AS modoVenta, p.bar_Descripcion, "
+    Private Const GRAPH_Desde As String = " FROM (SELECT *, idCliente AS bar_idCliente, nombre AS bar_Descripcion FROM Productos.Productos) p"
+    ' Products whose price is missing are marked; a composite product is no component.
+    Public Const GRAPH_Script_ConsultaProductos_DataTable As String = GRAPH_Columnas & "IF(p.precioSinIva IS NULL OR p.precioSinIva = 0, -1, 0) AS alerta_producto" & GRAPH_Desde & " WHERE p.elaborado = 0"
+    ' One product by its code (appended between the two), marked as found.
+    Public Const GRAPH_Script_ConsultaProductos_DataTableXcodigo1 As String = GRAPH_Columnas & "-1 AS alerta_producto" & GRAPH_Desde & " WHERE p.codigoBarra = '"
     Public Const GRAPH_Script_ConsultaProductos_DataTableXcodigo2 As String = "'"
     ' The components of a composite product (the parent's code is appended).
     Public Const GRAPH_Script_ConsultaComponentes_DataTable As String = "SELECT pc.IdArticulo AS codigoPadre, pc.CodComponente AS codigoHijo, pc.CodComponente, p.codigoBarra AS codigo_cli, p.codigoBarra AS codigo_interno, p.nombre AS descrip_producto, p.nombre AS DescComponente, p.bar_Descripcion, pc.CantidadComponente AS Cantidad, p.precioCompra AS coste, p.precioSinIva AS precio" &

@@ -33,7 +33,7 @@ Partial Public Class frmComponentes
 
         Dim strselect As String
         strselect = GRAPH_Script_ConsultaComponentes_DataTable & _parentCode
-        strselect = strselect & " ORDER BY pc.Cod_ProductoHijo"
+        strselect = strselect & " ORDER BY pc.CodComponente"
         Dim dt As DataTable
 
         dt = _database.ConsultaBD_DataTable(strselect)
@@ -46,18 +46,15 @@ Partial Public Class frmComponentes
             If IsDBNull(rwProducto.Cells(CLM_client_Precio).Value) = True Then
                 'hacer nada
             Else
-                If rwProducto.Cells(CLM_client_Precio).Value = 0 Then
-                    txtPrecio.Text = rwProducto.Cells(CLM_client_Precio).Value
-                End If
-
+                txtPrecio.Text = Math.Round(txtPrecio.Text + rwProducto.Cells(CLM_client_Precio).Value * rwProducto.Cells("Cantidad").Value, 2)
             End If
 
-            ' After the loop txtCoste holds the cost of the last row with a non-null cost, or 0
-            ' when there is none.
+            ' After the loop the totals hold the price and the cost of all the components, each
+            ' times its quantity; a null price or cost counts as 0.
             If IsDBNull(rwProducto.Cells(CLM_bar_Coste).Value) = True Then
                 'hacer nada
             Else
-                txtCoste.Text = rwProducto.Cells(CLM_bar_Coste).Value
+                txtCoste.Text = Math.Round(txtCoste.Text + rwProducto.Cells(CLM_bar_Coste).Value * rwProducto.Cells("Cantidad").Value, 2)
 
 
             End If
@@ -328,6 +325,8 @@ Partial Public Class frmComponentes
         ' Adds the blank entry with code 0; the values fill the columns in order, so the query
         ' must return the code first and the name second.
         dtCliente.Rows.Add(New Object() {0, ""})
+        ' Sorted by code, the blank entry is first: index 0, and where a cleared combo falls back.
+        dtCliente.DefaultView.Sort = CLM_client_Codigo
 
 
         cbProveedorBusca.DataSource = dtCliente

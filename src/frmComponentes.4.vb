@@ -10,14 +10,14 @@ Partial Public Class frmComponentes
 
     Private Sub LoadSections()
 
-        Dim SQLponderar As String = "SELECT Articulos.CodArticulo AS IdProducto, Articulos.DescArticulo FROM Articulos0 AS Articulos"
+        Dim SQLponderar As String = "SELECT Articulos.codigo AS IdProducto, Articulos.nombre AS DescArticulo FROM Productos AS Articulos"
 
         ' A client id of 1 or less lists every article. The store filter applies only inside a
         ' client filter, and only for store ids above 1.
         If Me._database.idCliente > 1 Then
             SQLponderar = SQLponderar & " WHERE Articulos.IdCliente = " & Me._database.idCliente
             If Me._database.tienda > 1 Then
-                SQLponderar = SQLponderar & " AND Articulos.IdTienda = " & Me._database.tienda
+                SQLponderar = SQLponderar & " AND Articulos.tienda = " & Me._database.tienda
             End If
         End If
 
@@ -38,7 +38,7 @@ Partial Public Class frmComponentes
 
     Private Sub OnProductCellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProductos.CellClick
 
-        If e.RowIndex > 0 Then
+        If e.RowIndex >= 0 Then
             Dim FormCompEmpl As New frmCantidadComponente(Me._database, Me._utilities)
             FormCompEmpl.ShowDialog()
 
@@ -50,7 +50,7 @@ Partial Public Class frmComponentes
                 Dim RepetidoBoolean As Boolean = Me.ComponentExists(ElegidoRow, ElegidoCod)
 
                 If RepetidoBoolean = False Then
-                    Dim Camb As String = "Where Articulos0.IdArticulo='" & Me._parentCode & "' AND CodComponente = " & ElegidoCod & ", Fecha='" & DateTime.Now.ToShortDateString() & "', CantidadComponente = " & FormCompEmpl.CantidadComponente & ""
+                    Dim Camb As String = "IdArticulo='" & Me._parentCode & "', CodComponente = " & ElegidoCod & ", Fecha='" & DateTime.Now.ToShortDateString() & "', CantidadComponente = " & FormCompEmpl.CantidadComponente & ""
 
                     Me._database.Insert_BD_Local("Componentes", Camb, "")
 
@@ -89,7 +89,7 @@ Partial Public Class frmComponentes
     End Function
 
     Private Sub OnComponentCellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridComponentes.CellClick
-        If e.RowIndex > 0 Then
+        If e.RowIndex >= 0 Then
 
             Dim ElegidoRow As Long = e.RowIndex
             Dim ElegidoCod As Long = Me.gridComponentes.Rows(ElegidoRow).Cells("CodComponente").Value
@@ -98,7 +98,7 @@ Partial Public Class frmComponentes
             Dim EliminarBoolean As MsgBoxResult = MsgBox("Se va a Eliminar el producto " & ElegidoDesc & " su Componente. ¿Estás Seguro?", MsgBoxStyle.YesNo, "Eliminar Componente")
 
             If EliminarBoolean = MsgBoxResult.Yes Then
-                Dim EliminarCmp As String = "Id = '" & Me._parentCode & "' AND CodComponente = " & ElegidoCod
+                Dim EliminarCmp As String = "IdArticulo = '" & Me._parentCode & "' AND CodComponente = " & ElegidoCod
                 Me._database.Delete_BD_Local("Componentes", EliminarCmp)
 
                 ' Reloading drops the deleted row so the duplicate check no longer sees it.
@@ -111,6 +111,15 @@ Partial Public Class frmComponentes
 
     Private Sub OnCloseClick(sender As Object, e As EventArgs) Handles cmdSalir.Click
         Me.Close()
+    End Sub
+
+End Class
+
+Partial Public Class frmComponentes
+
+    Private Sub OnProveedorBuscaChanged(sender As Object, e As EventArgs) Handles cbProveedorBusca.SelectedIndexChanged
+        ' No selection (-1) and the blank entry (0) show every product.
+        Filtrar_DataGridViewXProveedor(If(IsNumeric(cbProveedorBusca.SelectedValue), CLng(cbProveedorBusca.SelectedValue), -1), gridProductos)
     End Sub
 
 End Class

@@ -74,15 +74,22 @@ Module Ayudante
         Dim vistos As New List(Of Form)
         Dim textos As New List(Of String)
         Dim reloj As New Timer With {.Interval = 100}
-        ' Each tick answers the newest open dialog (again, if an answer did not close it yet).
+        Dim pendientes As New List(Of Form)
+        ' Each tick answers the newest open dialog, the last to appear (again, if an answer did not
+        ' close it yet). The answer runs after the tick, in the dialog's own loop, so that a
+        ' message it opens gets its ticks too.
         AddHandler reloj.Tick, Sub()
-                                   Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                                   If f Is Nothing Then Exit Sub
-                                   If Not vistos.Contains(f) Then
-                                       vistos.Add(f)
-                                       textos.Add(Texto(f))
-                                   End If
-                                   If responder Is Nothing Then f.DialogResult = DialogResult.Cancel Else responder(f)
+                                   For Each nuevo In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso Not vistos.Contains(x)).ToList()
+                                       vistos.Add(nuevo)
+                                       textos.Add(Texto(nuevo))
+                                   Next
+                                   Dim f As Form = vistos.LastOrDefault(Function(x) x.Visible AndAlso Not x.IsDisposed)
+                                   If f Is Nothing OrElse pendientes.Contains(f) Then Exit Sub
+                                   pendientes.Add(f)
+                                   f.BeginInvoke(Sub()
+                                                     If responder Is Nothing Then f.DialogResult = DialogResult.Cancel Else responder(f)
+                                                     pendientes.Remove(f)
+                                                 End Sub)
                                End Sub
         reloj.Start()
         Try
