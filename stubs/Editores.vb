@@ -5,7 +5,6 @@ Namespace Editores
     Public Class frmTabla
         Inherits Form
 
-        Private ReadOnly _cadena As String
         Private ReadOnly _adaptador As MySqlDataAdapter
         Private ReadOnly _tabla As New DataTable
         Public ReadOnly grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToDeleteRows = False}
@@ -16,8 +15,7 @@ Namespace Editores
             Text = titulo
             ClientSize = New Size(640, 400)
             StartPosition = FormStartPosition.CenterScreen
-            _cadena = bd.conexion.ConnectionString
-            _adaptador = New MySqlDataAdapter(consulta, _cadena)
+            _adaptador = New MySqlDataAdapter(consulta, bd.conexion.ConnectionString)
             Dim constructor As New MySqlCommandBuilder(_adaptador)
             _adaptador.InsertCommand = constructor.GetInsertCommand()
             ' A row added here takes the key the server gave it, and is the one chosen.
