@@ -66,7 +66,7 @@ Partial Public Class frmPrincipal
                 ' of the form reads it, and shows the colour.
                 sender.Tag = colorArgb
                 sender.BackColor = Cor.Color
-                If _esModoLectura = True Then SetButtonsVisible(0)
+                If _esModoLectura = True Then SetButtonsVisible(1)
             End If
         End If
 

@@ -233,6 +233,8 @@ Partial Class frmPrincipal
         '
         'Panel3
         '
+        Me.Panel3.Controls.Add(Me.frProveedores)
+        Me.Panel3.Controls.Add(Me.fr_NuevoCodigo)
         Me.Panel3.Controls.Add(Me.Label2)
         Me.Panel3.Controls.Add(Me.txtCodigo)
         Me.Panel3.Controls.Add(Me.Label3)
@@ -278,8 +280,6 @@ Partial Class frmPrincipal
         Me.Panel3.Controls.Add(Me.cmdComponentes)
         Me.Panel3.Controls.Add(Me.Panel4)
         Me.Panel3.Controls.Add(Me.frEliminar)
-        Me.Panel3.Controls.Add(Me.frProveedores)
-        Me.Panel3.Controls.Add(Me.fr_NuevoCodigo)
         Me.Panel3.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel3.Location = New System.Drawing.Point(0, 33)
         Me.Panel3.Name = "Panel3"
@@ -1157,12 +1157,12 @@ Partial Class frmPrincipal
         '
         'Panel2
         '
+        Me.Panel2.Controls.Add(Me.frOkCancel)
         Me.Panel2.Controls.Add(Me.cmdNuevo)
         Me.Panel2.Controls.Add(Me.cmdEliminar)
         Me.Panel2.Controls.Add(Me.cmdAyuda)
         Me.Panel2.Controls.Add(Me.cmdYoutube)
         Me.Panel2.Controls.Add(Me.cmdSalir)
-        Me.Panel2.Controls.Add(Me.frOkCancel)
         Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Panel2.Location = New System.Drawing.Point(0, 638)
         Me.Panel2.Name = "Panel2"

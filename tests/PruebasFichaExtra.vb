@@ -102,6 +102,35 @@ Public Class PruebasFichaExtra
         End Try
     End Sub
 
+    ''' <summary>The control that a click at the centre of `c` reaches: the visible child in front
+    ''' at that point, down the parents from the form.</summary>
+    Private Shared Function Alcanzado(f As Form, c As Control) As Control
+        Dim punto = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
+        Dim actual As Control = f
+        Do
+            Dim hijo = actual.GetChildAtPoint(actual.PointToClient(punto), GetChildAtPointSkip.Invisible)
+            If hijo Is Nothing Then Return actual
+            actual = hijo
+        Loop
+    End Function
+
+    <Fact>
+    Public Sub Paneles_GuardarProveedoresYCodigosEstanDelanteDeLoQueTapan()
+        Dim f = AbrirProductos()
+        Try
+            f.txtPrecio.Text = "0.65"
+            Assert.Same(f.cmdGuardar, Alcanzado(f, f.cmdGuardar))
+            Clic(f.cmdCancelar)
+            Clic(f.cmdOtrosProveedores)
+            Assert.Same(f.cmdSalirProveedor, Alcanzado(f, f.cmdSalirProveedor))
+            Clic(f.cmdSalirProveedor)
+            Clic(f.cmdNuevoCodigo)
+            Assert.Same(f.txtNuevoCodigo, Alcanzado(f, f.txtNuevoCodigo))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     Private Shared Sub Teclear(f As frmPrincipal, codigo As String)
         f.txtNuevoCodigo.Text = codigo
         Llamar(f, "OnNewCodeKeyPress", f.txtNuevoCodigo, New KeyPressEventArgs(ChrW(13)))
@@ -162,6 +191,7 @@ Public Class PruebasFichaExtra
                                                    End Sub)
             Assert.Equal(Color.Red.ToArgb(), f.picColorTPV.BackColor.ToArgb())
             Assert.Equal("-65536", f.picColorTPV.Tag)
+            Assert.True(f.frOkCancel.Visible, "guardar el color")
             Assert.Contains("300Kb", ConDialogos(Sub() Clic(f.picImagenTPV), Sub(d) ElegirFichero(d, grande)).Last())
             Assert.Equal("", f.picImagenTPV.Tag)
             ConDialogos(Sub() Clic(f.picImagenTPV), Sub(d) ElegirFichero(d, imagen))
