@@ -7,7 +7,7 @@ Namespace Editores
 
         Private ReadOnly _adaptador As MySqlDataAdapter
         Private ReadOnly _tabla As New DataTable
-        Public ReadOnly grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToDeleteRows = False}
+        Public ReadOnly grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToDeleteRows = False, .AllowUserToAddRows = False}
         ''' <summary>The key of the row added or chosen when the form closes with OK.</summary>
         Public codigo As Integer
 
@@ -18,22 +18,28 @@ Namespace Editores
             _adaptador = New MySqlDataAdapter(consulta, bd.conexion.ConnectionString)
             Dim constructor As New MySqlCommandBuilder(_adaptador)
             _adaptador.InsertCommand = constructor.GetInsertCommand()
-            ' A row added here takes the key the server gave it, and is the one chosen.
+            ' A row added here takes the key the server gave it.
             AddHandler _adaptador.RowUpdated, Sub(s, e)
-                                                  If e.StatementType <> StatementType.Insert Then Exit Sub
-                                                  e.Row(clave) = e.Command.LastInsertedId
-                                                  codigo = CInt(e.Command.LastInsertedId)
+                                                  If e.StatementType = StatementType.Insert Then e.Row(clave) = e.Command.LastInsertedId
                                               End Sub
             _adaptador.Fill(_tabla)
             grid.DataSource = _tabla
+            ' A row is added to the table, not through the grid's own new row (under Mono, committing
+            ' that one ends the program), and made current for the user to fill in.
+            Dim cmdAnadir As New Button With {.Text = "Añadir", .Dock = DockStyle.Bottom}
+            AddHandler cmdAnadir.Click, Sub()
+                                            _tabla.Rows.Add(_tabla.NewRow())
+                                            grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells(1)
+                                        End Sub
             Dim cmdAceptar As New Button With {.Text = "Aceptar", .Dock = DockStyle.Bottom}
             AddHandler cmdAceptar.Click, Sub()
                                              grid.EndEdit()
-                                             If grid.CurrentRow IsNot Nothing AndAlso TypeOf grid.CurrentRow.Cells(clave).Value Is Integer Then codigo = CInt(grid.CurrentRow.Cells(clave).Value)
                                              _adaptador.Update(_tabla)
+                                             If grid.CurrentRow IsNot Nothing Then codigo = CInt(grid.CurrentRow.Cells(clave).Value)
                                              DialogResult = DialogResult.OK
                                          End Sub
             Controls.Add(grid)
+            Controls.Add(cmdAnadir)
             Controls.Add(cmdAceptar)
         End Sub
 

@@ -242,7 +242,7 @@ Public Class PruebasFichaExtra
                              Dim editor = CType(d, Editores.frmTabla)
                              CType(editor.grid.DataSource, DataTable).Rows.Add(valores)
                              editor.grid.CurrentCell = editor.grid.Rows(editor.grid.Rows.Count - 1).Cells(1)
-                             Clic(editor.Controls.OfType(Of Button)().Single())
+                             Clic(editor.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Aceptar"))
                          End Sub
             ConDialogos(Sub() Clic(f.PictureBox2), Sub(d) anadir(d, {DBNull.Value, "Frutas Este", 0, 0}))
             Assert.Equal("Frutas Este", f.cbProveedor.Text)
