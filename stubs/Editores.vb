@@ -16,6 +16,8 @@ Namespace Editores
             ClientSize = New Size(640, 400)
             StartPosition = FormStartPosition.CenterScreen
             _adaptador = New MySqlDataAdapter(consulta, bd.conexion.ConnectionString)
+            ' One statement a row, so that each new row gets its own key back.
+            _adaptador.UpdateBatchSize = 1
             Dim constructor As New MySqlCommandBuilder(_adaptador)
             _adaptador.InsertCommand = constructor.GetInsertCommand()
             ' A row added here takes the key the server gave it.
@@ -30,6 +32,7 @@ Namespace Editores
             AddHandler cmdAnadir.Click, Sub()
                                             _tabla.Rows.Add(_tabla.NewRow())
                                             grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells(1)
+                                            grid.Focus()
                                         End Sub
             Dim cmdAceptar As New Button With {.Text = "Aceptar", .Dock = DockStyle.Bottom}
             AddHandler cmdAceptar.Click, Sub()
