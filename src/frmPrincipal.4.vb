@@ -60,7 +60,8 @@ Partial Public Class frmPrincipal
             If Long.TryParse(codigoBarraAnterior, codigoAnteriorNumerico) Then
                 cadenaAcumulada(3) = CStr(codigoAnteriorNumerico)
             Else
-                cadenaAcumulada(3) = String.Empty
+                ' No previous code: 0 is no product's code, so none is left out.
+                cadenaAcumulada(3) = "0"
             End If
             cadenaAcumulada(4) = ""
             sQuery = String.Concat(cadenaAcumulada)

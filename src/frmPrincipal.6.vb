@@ -289,9 +289,9 @@ Partial Public Class frmPrincipal
 
         Dim SQL As String = ""
         SQL = SQL & "NUEVOCODIGO='" & nuevocodigo & "',"
-        ' Date.Now is written as text in the current culture's format, and the listing sorts on
-        ' FECHA.
-        SQL = SQL & "FECHA='" & Date.Now & "',"
+        ' Date.Now is written as text in one sortable format, whatever the culture, as the listing
+        ' sorts on FECHA.
+        SQL = SQL & "FECHA='" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "',"
         SQL = SQL & "COD='" & codigo & "',"
 
         _database.Insert_BD_Local("Articulos_CodigosBarras", SQL, "")

@@ -3,8 +3,8 @@ Partial Public Class frmPrincipal
 
     Private Sub DeleteSelectedBarcode(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Codigos.CellClick
         Dim point As Point
-        ' Clicking a barcode does nothing unless the grid holds more than three rows.
-        If grid_Codigos.RowCount > 3 Then
+        ' Clicking does nothing while the grid holds no barcode.
+        If grid_Codigos.RowCount > 0 Then
             ' Places the delete dialog over the nested barcode panel in screen terms by adding
             ' each container's offset. For example, Top 100 + 50 + 20 + 10 + 27 gives Y = 207.
             point.Y = Me.Top + Panel3.Top + fr_NuevoCodigo.Top + fr_NuevoCodigo_2.Top + 27

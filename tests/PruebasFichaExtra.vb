@@ -137,18 +137,25 @@ Public Class PruebasFichaExtra
     End Sub
 
     <Fact>
-    Public Sub CodigosDeBarras_EnterAnadeYConMasDeTresSeBorraElElegido()
+    Public Sub CodigosDeBarras_EnterAnadeArribaSeCompruebaYSeBorraElElegido()
         Dim f = AbrirProductos()
         Try
             For Each codigo In {"111", "222", "333"}
-                BD.GrabacionBD("INSERT INTO Productos.Articulos_CodigosBarras VALUES ('" & codigo & "', '" & CStr(Date.Now.AddMinutes(-10 + CInt(codigo(0).ToString()))) & "', 1)")
+                BD.GrabacionBD("INSERT INTO Productos.Articulos_CodigosBarras VALUES ('" & codigo & "', '" & Date.Now.AddMinutes(-10 + CInt(codigo(0).ToString())).ToString("yyyy-MM-dd HH:mm:ss") & "', 1)")
             Next
             Clic(f.cmdNuevoCodigo)
             Assert.True(f.fr_NuevoCodigo.Visible)
             Assert.Equal("Agua mineral", f.lblProducto.Text)
             Teclear(f, "")
             Assert.Equal(3, f.grid_Codigos.Rows.Count)
-            Teclear(f, "444")
+            ' On a day-first culture too, the newest code is listed first.
+            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+            Try
+                Teclear(f, "444")
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = cultura
+            End Try
             Assert.Equal(4, f.grid_Codigos.Rows.Count)
             Assert.Equal("444", f.grid_Codigos.Rows(0).Cells("NUEVOCODIGO").Value)
             Assert.Equal("", f.txtNuevoCodigo.Text)
@@ -162,7 +169,12 @@ Public Class PruebasFichaExtra
             Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM Productos.Articulos_CodigosBarras WHERE NUEVOCODIGO='333'")))
             Assert.Equal(3, f.grid_Codigos.Rows.Count)
             borrar(0, DialogResult.OK)
-            Assert.Equal(3, f.grid_Codigos.Rows.Count)
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM Productos.Articulos_CodigosBarras WHERE NUEVOCODIGO='444'")))
+            Assert.Equal(2, f.grid_Codigos.Rows.Count)
+            ' A code that is no number is checked as well: here the yogurt's type is this barcode.
+            BD.GrabacionBD("UPDATE Productos.Productos SET tipo='8400000000017' WHERE codigo=2")
+            Assert.Contains("Yogur natural", ConDialogos(Sub() Teclear(f, "ABC")).Single())
+            Assert.Equal(2, f.grid_Codigos.Rows.Count)
             Clic(f.cmdCancelarCod)
             Assert.False(f.fr_NuevoCodigo.Visible)
         Finally
