@@ -216,7 +216,7 @@ Partial Public Class frmPrincipal
         Try
             Dim myfilter As String = String.Empty
             If texto.Length > 0 Then
-                myfilter = campo + " ='" + texto + "'"
+                myfilter = campo + " ='" + texto.Replace("'", "''") + "'"
             End If
             Me._bindingProductos.Filter = myfilter
             DataGridView.DataSource = Me._bindingProductos.DataSource

@@ -8,8 +8,8 @@ Partial Public Class frmPrincipal
 
     ''' <summary>
     ''' Returns -1 when no data source is bound, 0 if applying the filter throws, and otherwise the
-    ''' number of rows left visible. A supplier code of 0 or 4 clears the filter, so every product
-    ''' is shown.
+    ''' number of rows left visible. A supplier code of 0 ("Todos") or -1 (no selection) clears the
+    ''' filter, so every product is shown.
     ''' </summary>
     Public Function Filtrar_DataGridViewXProveedor(codProv As Long, DataGridView As DataGridView) As Integer
         If _bindingProductos.DataSource Is Nothing Then
@@ -21,7 +21,7 @@ Partial Public Class frmPrincipal
             Dim txtFiltro As String = String.Empty
 
             'Generae el filtro SQL
-            If codProv = 0 Or codProv = 4 Then
+            If codProv = 0 Or codProv = -1 Then
                 txtFiltro = ""
             Else
                 txtFiltro = "idProveedor = " & CStr(codProv)
@@ -43,7 +43,7 @@ Partial Public Class frmPrincipal
     End Function
 
     ''' <summary>
-    ''' Same return rules as the supplier filter. Section code 0 or 4 shows all rows, and 0 is the
+    ''' Same return rules as the supplier filter. Section code 0 or -1 shows all rows, and 0 is the
     ''' code the search combo gives to "TODAS".
     ''' </summary>
     Public Function Filtrar_DataGridViewXSeccion(codSeccion As Long, DataGridView As DataGridView) As Integer
@@ -56,7 +56,7 @@ Partial Public Class frmPrincipal
             Dim txtFiltro As String = String.Empty
 
             'Generae el filtro SQL
-            If codSeccion = 0 Or codSeccion = 4 Then
+            If codSeccion = 0 Or codSeccion = -1 Then
                 txtFiltro = ""
             Else
                 txtFiltro = "idFamilia = " & CStr(codSeccion)

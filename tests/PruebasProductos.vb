@@ -72,16 +72,22 @@ Public Class PruebasProductos
 
     <Fact>
     Public Sub Filtrar_PorSeccionYProveedor()
-        Dim f = AbrirProductos()
+        Preparar()
+        ' The yogurt's section and supplier have code 4.
+        BD.GrabacionBD("UPDATE Productos.Secciones SET codigo=4 WHERE codigo=2")
+        BD.GrabacionBD("UPDATE Proveedores.Proveedores SET Codigo=4 WHERE Codigo=2")
+        BD.GrabacionBD("UPDATE Productos.Productos SET idFamilia=4, idProveedor=4 WHERE codigo=2")
+        Dim f As New frmPrincipal()
         Try
-            f.cbSeccionBusca.SelectedValue = 2
+            f.Show()
+            f.cbSeccionBusca.SelectedValue = 4
             Assert.Equal(1, f.gridProductos.Rows.Count)
             Assert.Equal("Yogur natural", f.gridProductos.Rows(0).Cells("nombre").Value)
             f.cbSeccionBusca.SelectedValue = 0
             Assert.Equal(2, f.gridProductos.Rows.Count)
-            f.cbProveedorBusca.SelectedValue = 1
+            f.cbProveedorBusca.SelectedValue = 4
             Assert.Equal(1, f.gridProductos.Rows.Count)
-            Assert.Equal("Agua mineral", f.gridProductos.Rows(0).Cells("nombre").Value)
+            Assert.Equal("Yogur natural", f.gridProductos.Rows(0).Cells("nombre").Value)
             f.cbProveedorBusca.SelectedValue = 0
             Assert.Equal(2, f.gridProductos.Rows.Count)
         Finally
