@@ -213,9 +213,10 @@ Partial Public Class frmComponentes
             Dim filtro As String = String.Empty
             If texto.Length > 0 Then
 
-                ' Doubling quotes keeps the text inside the filter literal, and % on both sides
-                ' means "contains": typing O'Neil gives campo like '%O''Neil%'.
-                filtro = campo & " like '%" & Replace(texto, "'", "''") & "%'"
+                ' Doubling quotes keeps the text inside the filter literal, brackets keep [, ], *
+                ' and % literal, and % on both sides means "contains": typing O'Neil gives
+                ' campo like '%O''Neil%'.
+                filtro = campo & " like '%" & System.Text.RegularExpressions.Regex.Replace(Replace(texto, "'", "''"), "[\[\]*%]", "[$0]") & "%'"
 
             End If
 
@@ -314,7 +315,7 @@ Partial Public Class frmComponentes
             strProveedores = strProveedores & " AND p.bar_idCliente = " & _database.idCliente
 
             If _database.tienda < 0 Then
-                strProveedores = strProveedores & "" & _database.tienda
+                strProveedores = strProveedores & " AND p.IdTienda = " & _database.tienda
             End If
 
         End If
