@@ -93,55 +93,6 @@ Partial Public Class frmPrincipal
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents cbSeccion As System.Windows.Forms.ComboBox
     Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents codbarrasColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents fechacodbarrasColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents label26Control As System.Windows.Forms.Label
-    Friend WithEvents label25Control As System.Windows.Forms.Label
-    Friend WithEvents txtNuevoCodigoBox As System.Windows.Forms.TextBox
-    Friend WithEvents label24Control As System.Windows.Forms.Label
-    Friend WithEvents label29Control As System.Windows.Forms.Label
-    Friend WithEvents cmdNuevoCodigoButton As System.Windows.Forms.Button
-    Friend WithEvents panelCRGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents cmbCodImpCRCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents label31Control As System.Windows.Forms.Label
-    Friend WithEvents cmbTipoProdCRCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents label32Control As System.Windows.Forms.Label
-    Friend WithEvents cbSubSeccionCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents label33Control As System.Windows.Forms.Label
-    Friend WithEvents pictureBox5Control As System.Windows.Forms.PictureBox
-    Friend WithEvents cmdQuitarImagenButton As System.Windows.Forms.Button
-    Friend WithEvents cmdQuitarColorButton As System.Windows.Forms.Button
-    Friend WithEvents label37Control As System.Windows.Forms.Label
-    Friend WithEvents txtColumnaBox As System.Windows.Forms.TextBox
-    Friend WithEvents label36Control As System.Windows.Forms.Label
-    Friend WithEvents txtFilaBox As System.Windows.Forms.TextBox
-    Friend WithEvents label35Control As System.Windows.Forms.Label
-    Friend WithEvents txtPasilloBox As System.Windows.Forms.TextBox
-    Friend WithEvents label34Control As System.Windows.Forms.Label
-    Friend WithEvents label39Control As System.Windows.Forms.Label
-    Friend WithEvents txtBuscaColumnaBox As System.Windows.Forms.TextBox
-    Friend WithEvents label40Control As System.Windows.Forms.Label
-    Friend WithEvents txtBuscaFilaBox As System.Windows.Forms.TextBox
-    Friend WithEvents label41Control As System.Windows.Forms.Label
-    Friend WithEvents txtBuscaPasilloBox As System.Windows.Forms.TextBox
-    Friend WithEvents label38Control As System.Windows.Forms.Label
-    Friend WithEvents txtSerieBox As System.Windows.Forms.TextBox
-    Friend WithEvents label43Control As System.Windows.Forms.Label
-    Friend WithEvents pictureBox7Control As System.Windows.Forms.PictureBox
-    Friend WithEvents pictureBox6Control As System.Windows.Forms.PictureBox
-    Friend WithEvents cmdComponentesButton As System.Windows.Forms.Button
-    Friend WithEvents groupBox1Control As System.Windows.Forms.GroupBox
-    Friend WithEvents groupBox2Control As System.Windows.Forms.GroupBox
-    Friend WithEvents chkElaboradoCheck As System.Windows.Forms.CheckBox
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread, so its handler can touch controls
-    ''' directly. Tick only fires while the message loop is running and the timer is enabled.
-    ''' </summary>
-    Friend WithEvents tmrResaltoBotonTimer As System.Windows.Forms.Timer
-    Friend WithEvents lblProdElaboradoLabel As System.Windows.Forms.Label
-    Friend WithEvents cmbCodTarifaImpuestoCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents label42Control As Label
-    Friend WithEvents label44Control As Label
     Friend WithEvents txtCodCabys As TextBox
     ''' <summary>
     ''' Each grid column has its own field here, so code can refer to a column through its field
