@@ -804,4 +804,64 @@ Partial Class frmComponentes
         Me.ResumeLayout(False)
 
     End Sub
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents gridProductos As System.Windows.Forms.DataGridView
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox7 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents txtBuscaColumna As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txtBuscaFila As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents txtBuscaPasillo As System.Windows.Forms.TextBox
+    Friend WithEvents cbSeccionBusca As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtBuscaNombre As System.Windows.Forms.TextBox
+    Friend WithEvents cbProveedorBusca As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtBuscaCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents lblTitulo As System.Windows.Forms.Label
+    Friend WithEvents gridComponentes As System.Windows.Forms.DataGridView
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents txtCoste As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtPrecio As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lblDescClonar As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents codigo_cli As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SerieProd As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Pasillo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Fila As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Columna As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents stock As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents stockminimo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Descripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents coste As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents precio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents codigo_interno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents proveedor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents seccion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents subseccion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents impuesto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents observaciones As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents color As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents imagen As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Activo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents modoVenta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents codigoBarras_componente As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents descripcion_componente As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Cantidad As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
