@@ -340,17 +340,17 @@ Partial Public Class frmComponentes
 
     End Sub
 
-    Private Sub OnSearchFieldTwoChanged(sender As Object, e As EventArgs) Handles txtBuscaFila.TextChanged
+    Private Sub OnBuscaFilaChanged(sender As Object, e As EventArgs) Handles txtBuscaFila.TextChanged
 
         Filtrar_DataGridView(sender.text, CLM_Fila, gridProductos)
 
     End Sub
-    Private Sub OnSearchFieldThreeChanged(sender As Object, e As EventArgs) Handles txtBuscaColumna.TextChanged
+    Private Sub OnBuscaColumnaChanged(sender As Object, e As EventArgs) Handles txtBuscaColumna.TextChanged
 
         Filtrar_DataGridView(sender.text, CLM_Columna, gridProductos)
 
     End Sub
-    Private Sub OnSearchFieldOneChanged(sender As Object, e As EventArgs) Handles txtBuscaPasillo.TextChanged
+    Private Sub OnBuscaPasilloChanged(sender As Object, e As EventArgs) Handles txtBuscaPasillo.TextChanged
 
         Filtrar_DataGridView(sender.text, CLM_Pasillo, gridProductos)
 

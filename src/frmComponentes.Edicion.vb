@@ -10,23 +10,23 @@ Partial Public Class frmComponentes
 
     Private Sub LoadSections()
 
-        Dim SQLponderar As String = "SELECT Articulos.codigo AS IdProducto, Articulos.nombre AS DescArticulo FROM Productos AS Articulos"
+        Dim consulta As String = "SELECT Articulos.codigo AS IdProducto, Articulos.nombre AS DescArticulo FROM Productos AS Articulos"
 
         ' A client id of 1 or less lists every article. The store filter applies only inside a
         ' client filter, and only for store ids above 1.
         If Me._database.idCliente > 1 Then
-            SQLponderar = SQLponderar & " WHERE Articulos.IdCliente = " & Me._database.idCliente
+            consulta = consulta & " WHERE Articulos.IdCliente = " & Me._database.idCliente
             If Me._database.tienda > 1 Then
-                SQLponderar = SQLponderar & " AND Articulos.tienda = " & Me._database.tienda
+                consulta = consulta & " AND Articulos.tienda = " & Me._database.tienda
             End If
         End If
 
-        Dim DTponderacion As DataTable = Me._database.ConsultaBD_DataTable(SQLponderar)
+        Dim tabla As DataTable = Me._database.ConsultaBD_DataTable(consulta)
         ' Appended after the query, so it sits last. Its values follow the column order of the
         ' SELECT: IdProducto first, then DescArticulo.
-        DTponderacion.Rows.Add(-1, "Sin Producto")
+        tabla.Rows.Add(-1, "Sin Producto")
 
-        Me.cbSeccionBusca.DataSource = DTponderacion
+        Me.cbSeccionBusca.DataSource = tabla
         Me.cbSeccionBusca.DisplayMember = "DescArticulo"
         Me.cbSeccionBusca.ValueMember = "IdProducto"
         ' Index 0 is the first queried article. It is the sentinel row only when the query returns
@@ -36,13 +36,13 @@ Partial Public Class frmComponentes
     End Sub
 
 
-    Private Sub OnProductCellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProductos.CellClick
+    Private Sub OnProductCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProductos.CellClick
 
         If e.RowIndex >= 0 Then
-            Dim FormCompEmpl As New frmCantidadComponente(Me._database, Me._utilities)
-            FormCompEmpl.ShowDialog()
+            Dim frmCantidad As New frmCantidadComponente(Me._database, Me._utilities)
+            frmCantidad.ShowDialog()
 
-            If FormCompEmpl.DialogResult = Windows.Forms.DialogResult.OK Then
+            If frmCantidad.DialogResult = Windows.Forms.DialogResult.OK Then
 
                 Dim ElegidoRow As Long = e.RowIndex
                 Dim ElegidoCod As Long = Me.gridProductos.Rows(ElegidoRow).Cells("IdArticulo").Value
@@ -50,9 +50,9 @@ Partial Public Class frmComponentes
                 Dim RepetidoBoolean As Boolean = Me.ComponentExists(ElegidoRow, ElegidoCod)
 
                 If RepetidoBoolean = False Then
-                    Dim Camb As String = "IdArticulo='" & Me._parentCode & "', CodComponente = " & ElegidoCod & ", Fecha='" & DateTime.Now.ToShortDateString() & "', CantidadComponente = " & FormCompEmpl.CantidadComponente & ""
+                    Dim campos As String = "IdArticulo='" & Me._parentCode & "', CodComponente = " & ElegidoCod & ", Fecha='" & DateTime.Now.ToShortDateString() & "', CantidadComponente = " & frmCantidad.CantidadComponente & ""
 
-                    Me._database.Insert_BD_Local("Componentes", Camb, "")
+                    Me._database.Insert_BD_Local("Componentes", campos, "")
 
                     ' Reloading keeps the grid in step with the table, which the duplicate check
                     ' relies on.
@@ -88,16 +88,16 @@ Partial Public Class frmComponentes
 
     End Function
 
-    Private Sub OnComponentCellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridComponentes.CellClick
+    Private Sub OnComponentCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridComponentes.CellClick
         If e.RowIndex >= 0 Then
 
             Dim ElegidoRow As Long = e.RowIndex
             Dim ElegidoCod As Long = Me.gridComponentes.Rows(ElegidoRow).Cells("CodComponente").Value
             Dim ElegidoDesc As String = Me.gridComponentes.Rows(ElegidoRow).Cells("DescComponente").Value
 
-            Dim EliminarBoolean As MsgBoxResult = MsgBox("Se va a Eliminar el producto " & ElegidoDesc & " su Componente. ¿Estás Seguro?", MsgBoxStyle.YesNo, "Eliminar Componente")
+            Dim respuesta As MsgBoxResult = MsgBox("Se va a Eliminar el producto " & ElegidoDesc & " su Componente. ¿Estás Seguro?", MsgBoxStyle.YesNo, "Eliminar Componente")
 
-            If EliminarBoolean = MsgBoxResult.Yes Then
+            If respuesta = MsgBoxResult.Yes Then
                 Dim EliminarCmp As String = "IdArticulo = '" & Me._parentCode & "' AND CodComponente = " & ElegidoCod
                 Me._database.Delete_BD_Local("Componentes", EliminarCmp)
 

@@ -15,24 +15,24 @@ Partial Public Class frmComponentes
         _colorizer.ColorearFormulario(Me)
         ''Se declara las preferencias del sistema
         If If(LCase(_database.conexion.ConnectionString).Contains(StringConstants.GetString(365)), 1, 0) = NumericConstants.GetValue(268) Then
-            _providerName = StringConstants.GetString(402)
+            _displayMode = StringConstants.GetString(402)
         ElseIf LCase(_database.conexion.ConnectionString).Contains(StringConstants.GetString(431)) Or LCase(_database.conexion.ConnectionString).Contains(StringConstants.GetString(440)) Then
-            ' Only this branch changes the editing flag. The first branch sets the provider name
+            ' Only this branch changes the editing flag. The first branch sets the display mode
             ' but keeps whatever value the flag already had.
             _isEditingEnabled = CBool(NumericConstants.GetValue(272))
-            _providerName = StringConstants.GetString(402)
+            _displayMode = StringConstants.GetString(402)
         End If
 
-        ' This must follow provider detection, which sets the flag.
+        ' This must follow the display mode detection, which sets the flag.
         If If(_isEditingEnabled, 1, 0) = NumericConstants.GetValue(276) Then
-            ConfigureComponentMode()
+            ReconfigurarFormulario_smallvsFulLHD()
         End If
 
-        lblDescClonar.Text = _cloneDescription
+        lblDescClonar.Text = _parentDescription
     End Sub
 
     ''' <summary>Below Full HD the window takes the whole working area.</summary>
-    Private Sub ConfigureComponentMode()
+    Private Sub ReconfigurarFormulario_smallvsFulLHD()
         If Screen.PrimaryScreen.WorkingArea.Width < 1920 Then Me.WindowState = FormWindowState.Maximized
     End Sub
 End Class

@@ -14,8 +14,8 @@ Partial Public Class frmComponentes
     ''' These start as empty strings rather than Nothing, so they can be used as text before
     ''' anything is assigned.
     ''' </summary>
-    Private _cloneDescription As String = ""
-    Private _providerName As String = ""
+    Private _parentDescription As String = ""
+    Private _displayMode As String = ""
 
     ' Objeto de utilidades
     Private _utilities As Utilidades.Utilidades1
@@ -63,7 +63,7 @@ Partial Public Class frmComponentes
         Me._utilities = _ut
         Me._parentCode = _codigo
         Me._employeePermissions = _empAcceso
-        Me._cloneDescription = _nomProdPadre
+        Me._parentDescription = _nomProdPadre
         ' All fields, including the parent code and its description, are assigned before SetupForm
         ' runs.
         SetupForm()

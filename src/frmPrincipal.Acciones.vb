@@ -201,7 +201,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub InitializeForm(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+    Private Sub CancelEdit(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         LimpiarCampos()
         ShowSelectedProduct()
         SetButtonsVisible(False)
@@ -212,7 +212,7 @@ Partial Public Class frmPrincipal
         _isNewRecord = _employeePermissions.ObtenerRestriccionModificar(_database, Me.Name, "Productos")
     End Sub
 
-    Private Sub OnFormActivated(sender As Object, e As EventArgs) Handles txtFila.TextChanged, txtPasillo.TextChanged _
+    Private Sub OnFieldTextChanged(sender As Object, e As EventArgs) Handles txtFila.TextChanged, txtPasillo.TextChanged _
                 , txtCoste.TextChanged, txtPrecio.TextChanged, txtDescripcion.TextChanged, txtCodigo.TextChanged _
                 , txtObservaciones.TextChanged, txtSerie.TextChanged, txtColumna.TextChanged, txtStock.TextChanged _
                 , txtStockMinimo.TextChanged, txtImpuesto.TextChanged
@@ -258,13 +258,13 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub RefreshButtonsOnEnter(sender As Object, e As EventArgs) Handles cbSubSeccion.SelectedIndexChanged, cbProveedor.SelectedIndexChanged
+    Private Sub RefreshButtonsOnSelect(sender As Object, e As EventArgs) Handles cbSubSeccion.SelectedIndexChanged, cbProveedor.SelectedIndexChanged
         If _esModoLectura Then
             SetButtonsVisible(True)
         End If
     End Sub
 
-    Private Sub OnGridCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProductos.CellContentClick
+    Private Sub OnGridCellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProductos.CellContentClick
     End Sub
 
     Private Sub ShowProveedoresPanel(sender As Object, e As EventArgs) Handles cmdOtrosProveedores.Click

@@ -60,7 +60,7 @@ Partial Public Class frmPrincipal
 
 #Region "Utilidades"
 
-    Private Sub OnAceptarClick(sender As Object, e As EventArgs) Handles cmdSalir.Click
+    Private Sub OnSalirClick(sender As Object, e As EventArgs) Handles cmdSalir.Click
         ' Closing through this button always returns Cancel with codigo 0, so no product counts as
         ' chosen.
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -73,9 +73,9 @@ Partial Public Class frmPrincipal
 
         Me.BackColor = _colorear.ObtenerColor_Barras
 
-        _estaEnCR2 = estaEnCR()
+        _estaEnCR = estaEnCR()
 
-        If _estaEnCR2 Then
+        If _estaEnCR Then
             panelCR.Visible = True
             ' The grid gives up the height of panelCR so both fit; this runs once per load.
             gridProductos.Height = gridProductos.Height - panelCR.Height

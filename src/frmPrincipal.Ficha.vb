@@ -236,7 +236,7 @@ txtBuscaColumna.LostFocus, txtBuscaFila.LostFocus, txtBuscaPasillo.LostFocus, tx
             r = Nothing
 
 
-            If _estaEnCR2 Then
+            If _estaEnCR Then
 
                 Dim strSQL As String
                 Dim dr As DataTableReader

@@ -56,23 +56,23 @@ Partial Public Class frmPrincipal
 
 
     Private Sub PickColor(sender As Object, e As EventArgs) Handles picColorTPV.Click
-        Dim Cor = New ColorDialog
-        If Cor.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Dim dialogo = New ColorDialog
+        If dialogo.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Integer to String conversion, for example opaque red gives "-65536". The Tag
             ' therefore holds a signed ARGB number as text.
-            Dim colorArgb As String = Cor.Color.ToArgb
+            Dim colorArgb As String = dialogo.Color.ToArgb
             If colorArgb.Length > 0 Then
                 ' Late-bound on sender: the colour button keeps the ARGB text in Tag, as the rest
                 ' of the form reads it, and shows the colour.
                 sender.Tag = colorArgb
-                sender.BackColor = Cor.Color
+                sender.BackColor = dialogo.Color
                 If _esModoLectura = True Then SetButtonsVisible(1)
             End If
         End If
 
     End Sub
 
-    Private Sub ImportFile(sender As Object, e As EventArgs) Handles picImagenTPV.Click
+    Private Sub PickImage(sender As Object, e As EventArgs) Handles picImagenTPV.Click
         Dim ofd As New OpenFileDialog()
         ofd.Title = "Selecciona la imagen de TPV: " & txtDescripcion.Text
         ofd.InitialDirectory = Application.StartupPath & "\imagenes\articulos\"
@@ -121,7 +121,7 @@ Partial Public Class frmPrincipal
     End Function
 
 
-    Private Function IsFileLarge(_Ruta As String) As Boolean
+    Private Function IsFileSmall(_Ruta As String) As Boolean
         Dim size As Long
         size = FileLen(_Ruta)
         ' 307200 bytes is 300 × 1024, the same 300 KB limit.
@@ -132,7 +132,7 @@ Partial Public Class frmPrincipal
         End If
     End Function
 
-    Private Sub OpenHelp(sender As Object, e As EventArgs) Handles cmdYoutube.Click
+    Private Sub OpenHelpVideos(sender As Object, e As EventArgs) Handles cmdYoutube.Click
         Process.Start("https://www.youtube.com/playlist?list=PL7nw_StDnqvhVtBQz5QAON78z8sUyh4T2")
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub ApplyCodeChange(sender As Object, e As EventArgs) Handles cmdCopiarProducto.Click
+    Private Sub CopyProduct(sender As Object, e As EventArgs) Handles cmdCopiarProducto.Click
         txtCodigo.Text = BuildUniqueCode(txtCodigo.Text)
         ' LoadSuppliers and the barcode queries are keyed on codigo, so after this they no longer
         ' match the source product.
@@ -224,13 +224,13 @@ Partial Public Class frmPrincipal
         Return valor
     End Function
 
-    Private Sub RefreshUiState(sender As Object, e As EventArgs) Handles optPeso.CheckedChanged
+    Private Sub OnPesoCheckedChanged(sender As Object, e As EventArgs) Handles optPeso.CheckedChanged
 
         If _esModoLectura = True Then SetButtonsVisible(1)
 
     End Sub
 
-    Private Sub ResetUiState(sender As Object, e As EventArgs) Handles optUnidades.CheckedChanged
+    Private Sub OnUnidadesCheckedChanged(sender As Object, e As EventArgs) Handles optUnidades.CheckedChanged
         If _esModoLectura = True Then SetButtonsVisible(1)
 
     End Sub

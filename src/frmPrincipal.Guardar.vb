@@ -4,21 +4,21 @@ Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
     Private Sub SelectGridRow(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridProductos.CellClick
-        Dim veces As Long = e.RowIndex
-        If (veces < 0) Or (veces >= Me.gridProductos.Rows.Count) Then
-            veces = 0
+        Dim fila As Integer = e.RowIndex
+        If (fila < 0) Or (fila >= Me.gridProductos.Rows.Count) Then
+            fila = 0
         End If
 
-        If veces > -1 Then
+        If fila > -1 Then
             Me.gridProductos.ClearSelection()
-            Me.gridProductos.CurrentCell = Me.gridProductos.Rows(CInt(veces)).Cells("nombre")
+            Me.gridProductos.CurrentCell = Me.gridProductos.Rows(fila).Cells("nombre")
             Me.gridProductos.Refresh()
             ShowSelectedProduct()
         End If
     End Sub
 
     Private Function GetNextCode() As Long
-        Dim codigNew As Long = 0
+        Dim codigoNuevo As Long = 0
         Dim sQuery As String = "SELECT Max(codigo) as 'codigo' FROM Productos "
 
         If (Me._database.idCliente > 0) Then
@@ -28,11 +28,11 @@ Partial Public Class frmPrincipal
         Dim reader As DataTableReader = Me._database.ConsultaBD_DataTableReader(sQuery)
 
         If (reader.Read()) Then
-            codigNew = CLng(IIf(IsDBNull(reader("codigo")), 0, reader("codigo")))
-            codigNew = codigNew + 1
+            codigoNuevo = CLng(IIf(IsDBNull(reader("codigo")), 0, reader("codigo")))
+            codigoNuevo = codigoNuevo + 1
         End If
 
-        Return codigNew
+        Return codigoNuevo
     End Function
 
     Private Function CheckCodeAvailable(Optional ByVal codigoBarraAnterior As String = "") As Boolean
@@ -289,7 +289,7 @@ Partial Public Class frmPrincipal
             _database.GrabacionBD("UPDATE Productos SET " & campos & " WHERE codigo=@codigo", valores)
         End If
 
-        If _estaEnCR2 Then
+        If _estaEnCR Then
             _database.GrabacionBD("REPLACE INTO cambioPrecios (idProducto, tipoProduto, codImpuesto, codCabys, codTarifaImpuesto) VALUES (@codigo, @tipo, @impuesto, @cabys, @tarifa)",
                 New Dictionary(Of String, Object) From {{"@codigo", codigo}, {"@tipo", cmbTipoProdCR.Text}, {"@impuesto", cmbCodImpCR.Text}, {"@cabys", txtCodCabys.Text}, {"@tarifa", cmbCodTarifaImpuesto.Text}})
         End If

@@ -27,7 +27,7 @@ Partial Public Class frmPrincipal
             CargarCodigosBarras(grid, codigo)
         End If
     End Sub
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles cmbCodImpCR.TextChanged, cmbTipoProdCR.TextChanged, cmbCodTarifaImpuesto.TextChanged
+    Private Sub OnCRTextChanged(sender As Object, e As EventArgs) Handles cmbCodImpCR.TextChanged, cmbTipoProdCR.TextChanged, cmbCodTarifaImpuesto.TextChanged
         If _esModoLectura Then SetButtonsVisible(True)
     End Sub
 
@@ -64,13 +64,13 @@ Partial Public Class frmPrincipal
             SetButtonsVisible(True)
         End If
     End Sub
-    Private Sub HandleFilterBoxChanged(sender As Object, e As EventArgs) Handles txtBuscaPasillo.TextChanged
+    Private Sub OnBuscaPasilloChanged(sender As Object, e As EventArgs) Handles txtBuscaPasillo.TextChanged
         Filtrar_DataGridView(sender.Text, "Pasillo", gridProductos)
     End Sub
-    Private Sub HandleFilterComboChanged(sender As Object, e As EventArgs) Handles txtBuscaFila.TextChanged
+    Private Sub OnBuscaFilaChanged(sender As Object, e As EventArgs) Handles txtBuscaFila.TextChanged
         Filtrar_DataGridView(sender.Text, "Fila", gridProductos)
     End Sub
-    Private Sub HandleFilterWithCount(sender As Object, e As EventArgs) Handles txtBuscaColumna.TextChanged
+    Private Sub OnBuscaColumnaChanged(sender As Object, e As EventArgs) Handles txtBuscaColumna.TextChanged
         Dim cont As Integer = Filtrar_DataGridView(sender.Text, "Columna", gridProductos)
     End Sub
     Private Sub OpenComponentes(sender As Object, e As EventArgs) Handles cmdComponentes.Click

@@ -20,7 +20,7 @@ Partial Public Class frmPrincipal
     ''' used by _ultimoId. Copying between the two can overflow.
     ''' </summary>
     Public codigo As Long
-    Dim _estaEnCR2 As Boolean
+    Dim _estaEnCR As Boolean
     Dim _isNewRecord As Boolean
     Dim _veriFactuActivo As Boolean
     Dim _resizer As Redimensionar.Redimensionar

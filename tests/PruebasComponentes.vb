@@ -18,7 +18,7 @@ Public Class PruebasComponentes
     Private Shared Function Anadir(c As frmComponentes, fila As Integer, cantidad As String) As List(Of String)
         Dim veces As Integer = 0
         ' The first dialog is the quantity dialog itself: the rest are its messages.
-        Return ConDialogos(Sub() Llamar(c, "OnProductCellDoubleClick", c.gridProductos, New DataGridViewCellEventArgs(0, fila)),
+        Return ConDialogos(Sub() Llamar(c, "OnProductCellClick", c.gridProductos, New DataGridViewCellEventArgs(0, fila)),
                            Sub(d)
                                Dim dialogo = TryCast(d, frmCantidadComponente)
                                If dialogo Is Nothing Then
@@ -98,7 +98,7 @@ Public Class PruebasComponentes
         Dim c = AbrirComponentes()
         Try
             Anadir(c, 0, "2")
-            Dim quitar = Sub(respuesta As DialogResult) ConDialogos(Sub() Llamar(c, "OnComponentCellDoubleClick", c.gridComponentes, New DataGridViewCellEventArgs(0, 0)), Sub(d) d.DialogResult = respuesta)
+            Dim quitar = Sub(respuesta As DialogResult) ConDialogos(Sub() Llamar(c, "OnComponentCellClick", c.gridComponentes, New DataGridViewCellEventArgs(0, 0)), Sub(d) d.DialogResult = respuesta)
             quitar(DialogResult.No)
             Assert.Equal(1, c.gridComponentes.Rows.Count)
             quitar(DialogResult.Yes)
