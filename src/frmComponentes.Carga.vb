@@ -135,14 +135,10 @@ Partial Public Class frmComponentes
                       txtBuscaNombre.TextChanged, txtBuscaCodigo.TextChanged
 
 
-        Dim texto As TextBox = sender
-        If texto.Name <> txtBuscaCodigo.Name Then 'Si No es Busqueda por codigo FILTRA 
+        If sender IsNot txtBuscaCodigo Then 'Si No es Busqueda por codigo FILTRA 
 
 
-            Dim Cantidad As Long
-
-
-            Cantidad = Filtrar_DataGridView(sender.text, CLM_bar_Descripcion, gridProductos)
+            Filtrar_DataGridView(sender.text, CLM_bar_Descripcion, gridProductos)
 
         Else
             Dim Cantidad As Integer

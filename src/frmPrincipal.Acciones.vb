@@ -135,18 +135,12 @@ Partial Public Class frmPrincipal
 
         If IO.File.Exists(filePDF) Then
             'Lanzamos el fichero
-            Dim proceso As Process = Process.Start(filePDF)
+            Process.Start(filePDF)
         Else
             ' The message is assembled from the same name and folder, so the user sees exactly
             ' which file was looked for.
-            Dim electx(4) As String
-            electx(0) = "¡No hay ayuda disponible!" & vbCrLf & "Para ver la documentación para este apartado compruebe que existe el fichero en el directorio:" & vbCrLf & vbCrLf
-            electx(1) = LCase(Replace(lblTitulo.Text, " ", ""))
-            electx(2) = ".pdf" & vbCrLf & vbCrLf
-            electx(3) = Application.StartupPath
-            electx(4) = "\ayuda"
-
-            Dim answer = MsgBox(String.Concat(electx), MsgBoxStyle.Critical, "Posiblemente no tenga instalado el manual")
+            MsgBox("¡No hay ayuda disponible!" & vbCrLf & "Para ver la documentación para este apartado compruebe que existe el fichero en el directorio:" & vbCrLf & vbCrLf &
+                   LCase(Replace(lblTitulo.Text, " ", "")) & ".pdf" & vbCrLf & vbCrLf & Application.StartupPath & "\ayuda", MsgBoxStyle.Critical, "Posiblemente no tenga instalado el manual")
         End If
 
     End Sub

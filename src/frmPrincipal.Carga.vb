@@ -40,7 +40,7 @@ Partial Public Class frmPrincipal
         MyBase.New()
         _vieneDeCaja = False
 
-        _employeePermissions = New PermisosEmpleado.PermisosEmpleado(CStr(0), "tgAcceso")
+        _employeePermissions = New PermisosEmpleado.PermisosEmpleado("0", "tgAcceso")
 
         _database = ConexionBD.ConexionBD.AbrirConexion()
 
@@ -102,8 +102,8 @@ Partial Public Class frmPrincipal
         cbSeccionBusca.SelectedIndex = 0
         ' Panels are stacked under Panel1 with small overlaps: for Panel1.Height = 100 and
         ' Panel3.Height = 50, Panel3.Top is 73 and Panel2.Top is 128.
-        Panel3.Top = Panel1.Height + (-27)
-        Panel2.Top = Panel1.Height + Panel3.Height + (-22)
+        Panel3.Top = Panel1.Height - 27
+        Panel2.Top = Panel1.Height + Panel3.Height - 22
 
         _isNewRecord = _employeePermissions.ObtenerRestriccionModificar(_database, Me.Name, "Productos")
         ' ComprobarPermiso grants access while ListaRestricciones is still Nothing, so this list

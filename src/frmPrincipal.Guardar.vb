@@ -52,44 +52,24 @@ Partial Public Class frmPrincipal
             MsgBox("El código de barras del producto /" & reader("nombre"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
         End If
         If (correcto = True) Then
-            Dim cadenaAcumulada(4) As String
-            cadenaAcumulada(0) = "SELECT top 1 * FROM Productos WHERE tipo='"
-            cadenaAcumulada(1) = codigo
-            cadenaAcumulada(2) = "' AND codigo <> "
+            ' No previous code that is a number leaves 0 here, which is no product's code, so none
+            ' is left out.
             Dim codigoAnteriorNumerico As Long
-            If Long.TryParse(codigoBarraAnterior, codigoAnteriorNumerico) Then
-                cadenaAcumulada(3) = CStr(codigoAnteriorNumerico)
-            Else
-                ' No previous code: 0 is no product's code, so none is left out.
-                cadenaAcumulada(3) = "0"
-            End If
-            cadenaAcumulada(4) = ""
-            sQuery = String.Concat(cadenaAcumulada)
+            Long.TryParse(codigoBarraAnterior, codigoAnteriorNumerico)
+            sQuery = "SELECT top 1 * FROM Productos WHERE tipo='" & codigo & "' AND codigo <> " & codigoAnteriorNumerico
             If (Me._database.idCliente > 0) Then
-                Dim cadenaAcumulada_1(4) As String
-                cadenaAcumulada_1(0) = sQuery
-                cadenaAcumulada_1(1) = " AND idCliente = "
-                cadenaAcumulada_1(2) = CStr(Me._database.idCliente)
-                cadenaAcumulada_1(3) = " AND idCliente = "
-                cadenaAcumulada_1(4) = CStr(Me._database.idCliente)
-                sQuery = String.Concat(cadenaAcumulada_1)
+                sQuery = sQuery & " AND idCliente = " & Me._database.idCliente & " AND idCliente = " & Me._database.idCliente
                 If Me._database.tienda > 0 Then
-                    Dim cadenaAcumulada_2(4) As String
-                    cadenaAcumulada_2(0) = sQuery
-                    cadenaAcumulada_2(1) = " AND tienda = "
-                    cadenaAcumulada_2(2) = CStr(Me._database.tienda)
-                    cadenaAcumulada_2(3) = " AND tienda = "
-                    cadenaAcumulada_2(4) = CStr(Me._database.tienda)
-                    sQuery = String.Concat(cadenaAcumulada_2)
+                    sQuery = sQuery & " AND tienda = " & Me._database.tienda & " AND tienda = " & Me._database.tienda
                 End If
             End If
             reader = Me._database.ConsultaBD_DataTableReader(sQuery)
             If (reader.Read()) Then
                 correcto = False
                 If reader("codigo") <> Me.codigo Then
-                    Dim result As MsgBoxResult = MsgBox("El código de barras del producto /" & reader("nombre"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                    MsgBox("El código de barras del producto /" & reader("nombre"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
                 Else
-                    Dim result As MsgBoxResult = MsgBox("No se ha detectado cambios en el código de barras.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                    MsgBox("No se ha detectado cambios en el código de barras.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
                 End If
 
             End If
@@ -120,7 +100,7 @@ Partial Public Class frmPrincipal
                             If txtImpuesto.Text.Length > 0 Then
                                 correcto = True
                             Else
-                                Dim result As MsgBoxResult = MsgBox("Es obligatorio elegir el Impuesto para el Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                                MsgBox("Es obligatorio elegir el Impuesto para el Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
                                 Me.txtImpuesto.Focus()
                             End If
                         Else
@@ -128,7 +108,7 @@ Partial Public Class frmPrincipal
                             Me.txtCoste.Focus()
                         End If
                     Else
-                        Dim result As MsgBoxResult = MsgBox("Es obligatorio ingresar el Precio del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                        MsgBox("Es obligatorio ingresar el Precio del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
                         Me.txtPrecio.Focus()
                     End If
                 Else
@@ -137,11 +117,11 @@ Partial Public Class frmPrincipal
 
                 End If
             Else
-                Dim result As MsgBoxResult = MsgBox("Es obligatorio elegir el Proveedor del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+                MsgBox("Es obligatorio elegir el Proveedor del Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
                 Me.cbProveedor.Focus()
             End If
         Else
-            Dim result As MsgBoxResult = MsgBox("Es obligatorio ingresar un Nombre para el Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
+            MsgBox("Es obligatorio ingresar un Nombre para el Producto.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error")
             Me.txtDescripcion.Focus()
         End If
 
@@ -161,7 +141,7 @@ Partial Public Class frmPrincipal
             End If
         Else
             verifactu = True
-            Dim q As Integer = Me._database.GrabacionBD("INSERT INTO configuracion (tipoVerifactu) VALUES('S')")
+            Me._database.GrabacionBD("INSERT INTO configuracion (tipoVerifactu) VALUES('S')")
         End If
 
         reader.Close()
@@ -195,10 +175,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub FilterTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuscaCodigo.TextChanged, txtBuscaNombre.TextChanged
-        Dim caja As TextBox
-
-        caja = CType(sender, TextBox)
-        If caja.Name = "txtBuscaCodigo" Then
+        If sender Is txtBuscaCodigo Then
             Dim agrupado As Long = Filtrar_DataGridView(sender.Text, "codigoBarra", gridProductos)
             If agrupado = 0 Then
                 Me.LoadProductGrid(sender.Text)

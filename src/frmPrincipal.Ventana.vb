@@ -22,7 +22,7 @@ Partial Public Class frmPrincipal
     Public Sub EliminarCodigoBarras(nuevocodigo As String, codigo As Long, ByRef grid As DataGridView)
         ' An empty code deletes nothing and leaves the grid as it was.
         If nuevocodigo <> "" Then
-            Dim RESULTADO As Integer = _database.Delete_BD_Local("Articulos_CodigosBarras", "COD=" & codigo & " AND NUEVOCODIGO='" & nuevocodigo.Replace("'", "''") & "'")
+            _database.Delete_BD_Local("Articulos_CodigosBarras", "COD=" & codigo & " AND NUEVOCODIGO='" & nuevocodigo.Replace("'", "''") & "'")
             ' Reloads the grid from the table so that it shows what remains after the delete.
             CargarCodigosBarras(grid, codigo)
         End If
@@ -71,7 +71,7 @@ Partial Public Class frmPrincipal
         Filtrar_DataGridView(sender.Text, "Fila", gridProductos)
     End Sub
     Private Sub OnBuscaColumnaChanged(sender As Object, e As EventArgs) Handles txtBuscaColumna.TextChanged
-        Dim cont As Integer = Filtrar_DataGridView(sender.Text, "Columna", gridProductos)
+        Filtrar_DataGridView(sender.Text, "Columna", gridProductos)
     End Sub
     Private Sub OpenComponentes(sender As Object, e As EventArgs) Handles cmdComponentes.Click
         Dim _form As New frmComponentes(_database, _utilities, _employeePermissions, codigo, txtDescripcion.Text)
