@@ -227,8 +227,7 @@ Partial Public Class frmPrincipal
         txtFila.Text = ""
         txtColumna.Text = ""
         txtSerie.Text = ""
-        ' ARGB -1 is opaque white.
-        picColorTPV.BackColor = Color.FromArgb(-1)
+        picColorTPV.BackColor = Color.White
         picImagenTPV.Image = Nothing
         picImagenTPV.Tag = ""
         optUnidades.Checked = True

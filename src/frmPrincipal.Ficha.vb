@@ -158,7 +158,7 @@ txtBuscaColumna.LostFocus, txtBuscaFila.LostFocus, txtBuscaPasillo.LostFocus, tx
             picColorTPV.Tag = ""
             ' Reset before reading so the previous product's colour is not kept. A Tag of "" marks
             ' that no colour is stored.
-            picColorTPV.BackColor = Color.FromArgb(-8355712)
+            picColorTPV.BackColor = Color.Gray
 
             If IsDBNull(r.Cells("color").Value) = False Then
 

@@ -66,7 +66,7 @@ Partial Public Class frmPrincipal
                 ' of the form reads it, and shows the colour.
                 sender.Tag = colorArgb
                 sender.BackColor = dialogo.Color
-                If _esModoLectura = True Then SetButtonsVisible(1)
+                If _esModoLectura = True Then SetButtonsVisible(True)
             End If
         End If
 
@@ -88,7 +88,7 @@ Partial Public Class frmPrincipal
                     sender.Tag = _ArchivoOrigen
                     sender.Load(_ArchivoOrigen)
 
-                    If _esModoLectura = True Then SetButtonsVisible(1)
+                    If _esModoLectura = True Then SetButtonsVisible(True)
                 Else
                     MsgBox("No se ha podido aplicar la imagen porque excede los 300Kb de tamaño de archivo", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advertencia")
 
@@ -150,7 +150,7 @@ Partial Public Class frmPrincipal
             cmdComponentes.BackColor = cmdSalir.BackColor
         End If
 
-        If _esModoLectura = True Then SetButtonsVisible(1)
+        If _esModoLectura = True Then SetButtonsVisible(True)
 
     End Sub
 
@@ -226,12 +226,12 @@ Partial Public Class frmPrincipal
 
     Private Sub OnPesoCheckedChanged(sender As Object, e As EventArgs) Handles optPeso.CheckedChanged
 
-        If _esModoLectura = True Then SetButtonsVisible(1)
+        If _esModoLectura = True Then SetButtonsVisible(True)
 
     End Sub
 
     Private Sub OnUnidadesCheckedChanged(sender As Object, e As EventArgs) Handles optUnidades.CheckedChanged
-        If _esModoLectura = True Then SetButtonsVisible(1)
+        If _esModoLectura = True Then SetButtonsVisible(True)
 
     End Sub
 
@@ -247,7 +247,7 @@ Partial Public Class frmPrincipal
         fr_NuevoCodigo.Visible = True
         Panel4.Enabled = True
 
-        SetButtonsVisible(1)
+        SetButtonsVisible(True)
 
         txtNuevoCodigo.Text = ""
 
@@ -263,7 +263,7 @@ Partial Public Class frmPrincipal
     Private Sub HideNewCodePanel(sender As Object, e As EventArgs) Handles cmdCancelarCod.Click
         fr_NuevoCodigo.Visible = False
         Panel4.Enabled = True
-        SetButtonsVisible(1)
+        SetButtonsVisible(True)
         ShowSelectedProduct()
     End Sub
 

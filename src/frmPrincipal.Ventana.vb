@@ -51,8 +51,7 @@ Partial Public Class frmPrincipal
     End Sub
     Private Sub ResetColorTPV(sender As Object, e As EventArgs) Handles cmdQuitarColor.Click
         If _esModoLectura Then
-            ' ARGB -1 is opaque white.
-            picColorTPV.BackColor = Color.FromArgb(-1)
+            picColorTPV.BackColor = Color.White
             picColorTPV.Tag = ""
             SetButtonsVisible(True)
         End If
