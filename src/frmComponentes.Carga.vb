@@ -316,17 +316,17 @@ Partial Public Class frmComponentes
 
         End If
 
-        Dim dtCliente As DataTable
-        dtCliente = _database.ConsultaBD_DataTable(strProveedores)
+        Dim dtProveedores As DataTable
+        dtProveedores = _database.ConsultaBD_DataTable(strProveedores)
 
         ' Adds the blank entry with code 0; the values fill the columns in order, so the query
         ' must return the code first and the name second.
-        dtCliente.Rows.Add(New Object() {0, ""})
+        dtProveedores.Rows.Add(New Object() {0, ""})
         ' Sorted by code, the blank entry is first: index 0, and where a cleared combo falls back.
-        dtCliente.DefaultView.Sort = CLM_client_Codigo
+        dtProveedores.DefaultView.Sort = CLM_client_Codigo
 
 
-        cbProveedorBusca.DataSource = dtCliente
+        cbProveedorBusca.DataSource = dtProveedores
 
 
         cbProveedorBusca.DisplayMember = CLM_client_Nombre

@@ -18,17 +18,17 @@ Partial Public Class frmPrincipal
         End If
 
         Try
-            Dim txtFiltro As String = String.Empty
+            Dim filtro As String = String.Empty
 
             'Generae el filtro SQL
             If codProv = 0 Or codProv = -1 Then
-                txtFiltro = ""
+                filtro = ""
             Else
-                txtFiltro = "idProveedor = " & CStr(codProv)
+                filtro = "idProveedor = " & codProv
             End If
 
             ' An empty Filter string on a BindingSource removes any filtering.
-            _bindingProductos.Filter = txtFiltro
+            _bindingProductos.Filter = filtro
 
             'Actualmente el DataGridView esta asignado a _bindingProductos directamente
             'pero lo hago de esta manera para que se realice el filtro correctamente
@@ -53,16 +53,16 @@ Partial Public Class frmPrincipal
         End If
 
         Try
-            Dim txtFiltro As String = String.Empty
+            Dim filtro As String = String.Empty
 
             'Generae el filtro SQL
             If codSeccion = 0 Or codSeccion = -1 Then
-                txtFiltro = ""
+                filtro = ""
             Else
-                txtFiltro = "idFamilia = " & CStr(codSeccion)
+                filtro = "idFamilia = " & codSeccion
             End If
 
-            _bindingProductos.Filter = txtFiltro
+            _bindingProductos.Filter = filtro
 
             'Actualmente el DataGridView esta asignado a _bindingProductos directamente
             'pero lo hago de esta manera para que se realice el filtro correctamente
@@ -182,11 +182,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     ''' <summary>
-    ''' This does nothing unless _isNewRecord is true. It then shows OK/Cancel and hides the other
+    ''' This does nothing unless _puedeModificar is true. It then shows OK/Cancel and hides the other
     ''' action buttons, or the reverse. cmdComponentes is only touched for elaborated products.
     ''' </summary>
     Private Sub SetButtonsVisible(mostrar As Boolean)
-        If _isNewRecord Then
+        If _puedeModificar Then
             cmdOtrosProveedores.Visible = Not mostrar
             cmdNuevoCodigo.Visible = Not mostrar
             cmdCopiarProducto.Visible = Not mostrar
@@ -201,9 +201,9 @@ Partial Public Class frmPrincipal
         SetButtonsVisible(False)
         lblDescClonar.Visible = False
 
-        ' _isNewRecord is refreshed from the employee's modify restriction, and this value gates
+        ' _puedeModificar is refreshed from the employee's modify restriction, and this value gates
         ' SetButtonsVisible.
-        _isNewRecord = _employeePermissions.ObtenerRestriccionModificar(_database, Me.Name, "Productos")
+        _puedeModificar = _employeePermissions.ObtenerRestriccionModificar(_database, Me.Name, "Productos")
     End Sub
 
     Private Sub OnFieldTextChanged(sender As Object, e As EventArgs) Handles txtFila.TextChanged, txtPasillo.TextChanged _
@@ -212,9 +212,9 @@ Partial Public Class frmPrincipal
                 , txtStockMinimo.TextChanged, txtImpuesto.TextChanged
 
         ' This runs on every keystroke in the listed fields. OK/Cancel appears only in read mode
-        ' when _isNewRecord is set.
+        ' when _puedeModificar is set.
         If _esModoLectura Then
-            If _isNewRecord Then
+            If _puedeModificar Then
                 SetButtonsVisible(True)
             End If
         End If

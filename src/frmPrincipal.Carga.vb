@@ -105,7 +105,7 @@ Partial Public Class frmPrincipal
         Panel3.Top = Panel1.Height - 27
         Panel2.Top = Panel1.Height + Panel3.Height - 22
 
-        _isNewRecord = _employeePermissions.ObtenerRestriccionModificar(_database, Me.Name, "Productos")
+        _puedeModificar = _employeePermissions.ObtenerRestriccionModificar(_database, Me.Name, "Productos")
         ' ComprobarPermiso grants access while ListaRestricciones is still Nothing, so this list
         ' must be loaded before any check.
         _employeePermissions.ObtenerListaRestricciones(_database)
@@ -118,12 +118,12 @@ Partial Public Class frmPrincipal
     End Sub
 
     'Función privada que devuelve un boolean que indica si el usuario tiene o no acceso al formulario dependiendo de si el usuario esta o no en la tienda 
-    Private Function ComprobarPermiso(lplaza As String) As Boolean
+    Private Function ComprobarPermiso(nombreControl As String) As Boolean
 
         Dim tienda_activa As Boolean = True 'Booleano de la función
         If _employeePermissions IsNot Nothing AndAlso _employeePermissions.ListaRestricciones IsNot Nothing Then
 
-            Dim _permUsuario As New PermisosEmpleado.Permisos("Productos", "Productos", lplaza) 'Variables para comprobar en la lista de restricciones
+            Dim _permUsuario As New PermisosEmpleado.Permisos("Productos", "Productos", nombreControl) 'Variables para comprobar en la lista de restricciones
             If _employeePermissions.ListaRestricciones.Contains(_permUsuario) Then
 
 

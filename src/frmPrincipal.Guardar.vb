@@ -160,8 +160,8 @@ Partial Public Class frmPrincipal
     Private Sub OnNewProduct(sender As Object, e As EventArgs) Handles cmdNuevo.Click
         If Me._utilities.ComprobarLimiteItems("limiteProductos") = False Then
             If ComprobarPermiso(Me.cmdNuevo.Name) = True Then
-                'Ponemos la variable _isNewRecord como cierto -> para meter dentro del codigo saber si esta dándose de alta
-                Me._isNewRecord = True
+                'Ponemos la variable _puedeModificar como cierto -> el producto que se está dando de alta se puede editar
+                Me._puedeModificar = True
                 Me.LimpiarCampos()
                 Me.SetButtonsVisible(True)
                 Me.txtStock.ReadOnly = False
@@ -176,8 +176,8 @@ Partial Public Class frmPrincipal
 
     Private Sub FilterTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuscaCodigo.TextChanged, txtBuscaNombre.TextChanged
         If sender Is txtBuscaCodigo Then
-            Dim agrupado As Long = Filtrar_DataGridView(sender.Text, "codigoBarra", gridProductos)
-            If agrupado = 0 Then
+            Dim encontrados As Long = Filtrar_DataGridView(sender.Text, "codigoBarra", gridProductos)
+            If encontrados = 0 Then
                 Me.LoadProductGrid(sender.Text)
             End If
         Else

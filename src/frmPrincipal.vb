@@ -21,7 +21,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Public codigo As Long
     Dim _estaEnCR As Boolean
-    Dim _isNewRecord As Boolean
+    Dim _puedeModificar As Boolean
     Dim _veriFactuActivo As Boolean
     Dim _resizer As Redimensionar.Redimensionar
     Dim _colorear As Redimensionar.Colorear
